@@ -1,0 +1,134 @@
+Imports System.Web
+
+Public Class ClsOutBook
+    Public Event ReturnMsg(ByVal nReturn As String)
+
+    Sub Start(ByVal OutList As String)
+        Try
+            RaiseEvent ReturnMsg("开始制作电子书")
+            Dim TempArray() As String : TempArray = Split(OutList, "|")
+            ' The loop starts at 1, so the text before the first "|" is never used. For example,
+            ' "|A|B" exports book folders A and B.
+            For I As Integer = 1 To UBound(TempArray)
+                Dim MyXmlFile As Clsxml = New Clsxml("Book\" & TempArray(I) & "\Config.xml")
+                Dim TempBookName As String = Cfun.HtmlDecode(MyXmlFile.GetNodeXml("书籍信息", "书籍名称"))
+                RaiseEvent ReturnMsg("0%←" & TempBookName)
+                Dim TempPath As String = "Ebook\" & ToFileName(TempBookName) & ".txt"
+                ' All the writes below append, so an existing file with the same name must be
+                ' deleted first.
+                If Not Dir(TempPath) = "" Then Call Cfil.DelFile(TempPath)
+                My.Computer.FileSystem.WriteAllText(TempPath, TempBookName & vbCrLf, True)
+                Dim MyAccess As ClsAccess = New ClsAccess : Call MyAccess.Open("Book\" & TempArray(I) & "\Book.mdb")
+                ' This counts every chapter, including any whose VolID matches no volume title and
+                ' so never reaches the progress count. If there are no chapters, the loop below
+                ' never runs and nothing is divided by zero.
+                Dim TempCount As Integer = MyAccess.Cont("Select * From BookList Order by Sort Asc")
+                Dim TempIndex As Integer = 0
+                Dim MyBookVol As OleDb.OleDbDataReader : MyBookVol = MyAccess.Read("Select * From BookVol Order by Sort Asc")
+                If MyBookVol.HasRows Then
+                    Do While MyBookVol.Read
+                        My.Computer.FileSystem.WriteAllText(TempPath, Cfun.HtmlDecode(MyBookVol.Item("Title")), True)
+                        ' Chapters are matched to a volume by its Title, not its ID. Single quotes
+                        ' are doubled so titles containing an apostrophe still form valid SQL.
+                        Dim MyBookList As OleDb.OleDbDataReader : MyBookList = MyAccess.Read("Select * From BookList Where VolID='" & MyBookVol.Item("Title").ToString.Replace("'", "''") & "' Order by Sort Asc")
+                        If MyBookList.HasRows Then
+                            Do While MyBookList.Read
+                                My.Computer.FileSystem.WriteAllText(TempPath, Cfun.HtmlDecode(MyBookList.Item("Title")), True)
+                                My.Computer.FileSystem.WriteAllText(TempPath, Cfun.OutBookReplace(Cfil.ReadTxt("Book\" & TempArray(I) & "\" & MyBookList.Item("ID") & ".txt", "GB2312")), True)
+                                TempIndex += 1
+                                ' The percentage has no decimals. For example, 3 of 8 chapters
+                                ' shows as "38%".
+                                RaiseEvent ReturnMsg(FormatPercent(TempIndex / TempCount, 0, TriState.True) & "←" & TempBookName)
+                            Loop
+                        End If : MyBookList.Close()
+                    Loop
+                End If : MyBookVol.Close()
+                MyAccess.Close()
+                FileClose()
+                RaiseEvent ReturnMsg("电子书：" & TempBookName & " 制作完成")
+            Next
+            RaiseEvent ReturnMsg("所有电子书制作完成")
+            ' This is set only after every book finishes. An exception skips it.
+            Out_IsOff = "Stop"
+        Catch ex As Exception : MsgBox(ex.ToString) : End Try
+    End Sub
+
+    Private Shared Function ToFileName(ByVal Name As String) As String
+        If Name Is Nothing Then Return Name
+        For Each C As Char In IO.Path.GetInvalidFileNameChars()
+            Name = Name.Replace(C, "_"c)
+        Next
+        Return Name
+    End Function
+End Class
+
+Public Class ClsSearch
+    Private IsStop As String
+    Public Structure OutMsg
+        Dim BookName As String
+        Dim BookAct As String
+        Dim BookUrl As String
+    End Structure : Public OutStr As OutMsg
+    Public Event ReturnMsg(ByVal nReturn As OutMsg)
+    Sub start(ByVal TempStop As String)
+        IsStop = TempStop.ToString
+        ' The search runs only while the global Search_IsOff equals the token passed in. Changing
+        ' Search_IsOff stops this worker at its next check.
+        If Not Search_IsOff = IsStop Then Exit Sub
+        If Dir("Temp\TempSearchBook.xml") = "" Then Exit Sub
+        Dim MyXmlDoc As System.Xml.XmlDocument = New System.Xml.XmlDocument
+        Dim TempActName As String
+        Dim TempSearchKey As String
+        ' Loading, removing the first entry and saving happen under one lock, so two calls on this
+        ' instance cannot take the same queue entry.
+        SyncLock Me
+            Call MyXmlDoc.Load("Temp\TempSearchBook.xml")
+            Dim MyRoot As Xml.XmlNode : MyRoot = MyXmlDoc.SelectSingleNode("Root")
+            Dim MyParentNode As Xml.XmlNode : MyParentNode = MyRoot.SelectSingleNode("Search")
+            Dim MyChildNode As Xml.XmlNode : MyChildNode = MyParentNode.FirstChild
+            If MyChildNode Is Nothing Then Exit Sub
+            TempActName = MyChildNode.Name
+            TempSearchKey = MyChildNode.InnerText
+            Call MyParentNode.RemoveChild(MyChildNode)
+            Call MyXmlDoc.Save("Temp\TempSearchBook.xml")
+        End SyncLock
+        Call SearchBookOne(TempActName, TempSearchKey)
+        ' Each call recurses once per queued entry until the queue is empty or the token no longer
+        ' matches.
+        Call start(IsStop)
+    End Sub
+
+    Private Sub SearchBookOne(ByVal ActName As String, ByVal SearchKey As String)
+        Dim XmlFile As Clsxml
+        XmlFile = New Clsxml("ActConfig\" & ActName & "\采集规则.xml")
+        If Not Search_IsOff = IsStop.ToString Then Exit Sub
+        Dim SearchUrl As String = XmlFile.GetNodeXml("搜索规则", "搜书地址").Replace("{$Key$}", HttpUtility.UrlEncode(Trim(SearchKey), System.Text.Encoding.GetEncoding(XmlFile.GetNodeXml("搜索规则", "编码"))))
+        Dim SearchListHtmlCode As String = CCod.GetCode(SearchUrl, XmlFile.GetNodeXml("搜索规则", "编码"), XmlFile.GetNodeXml("搜索规则", "超时时间"), XmlFile.GetNodeXml("搜索规则", "搜索预加载"))
+        ' "Errr" is the failure value returned by fetching and extracting.
+        If SearchListHtmlCode = "Errr" Then Exit Sub
+        SearchListHtmlCode = Cfun.Extract(SearchListHtmlCode, XmlFile.GetNodeXml("搜索规则", "搜索列表开始"), XmlFile.GetNodeXml("搜索规则", "搜索列表结束"), "False")
+        If SearchListHtmlCode = "Errr" Then Exit Sub
+        Dim Arr() As String : Arr = Split(SearchListHtmlCode, XmlFile.GetNodeXml("搜索规则", "书籍分割"))
+        For I As Integer = 0 To UBound(Arr)
+            If Not Search_IsOff = IsStop Then Exit Sub
+            Dim TempBookName As String = Cfun.BadWordReplace(Cfun.Extract(Arr(I), XmlFile.GetNodeXml("搜索规则", "书名开始"), XmlFile.GetNodeXml("搜索规则", "书名结束"), "False"), "ActConfig\" & ActName & "\书籍名称过滤.xml")
+            If TempBookName = "Errr" Or TempBookName = "" Then Continue For
+            Dim TemppBookUrl As String = Cfun.BadWordReplace(Cfun.Extract(Trim(Arr(I)), XmlFile.GetNodeXml("搜索规则", "书页开始"), XmlFile.GetNodeXml("搜索规则", "书页结束"), "False"), "ActConfig\" & ActName & "\书籍地址过滤.xml")
+            ' Relative links get the site's base address prepended.
+            If Not TemppBookUrl.ToLower.StartsWith("http://") And Not TemppBookUrl.ToLower.StartsWith("https://") Then TemppBookUrl = XmlFile.GetNodeXml("书页规则", "书页绝对地址") & TemppBookUrl
+            If TemppBookUrl = "Errr" Or TemppBookUrl = "" Then Continue For
+            Call SetStatus(TempBookName, ActName, TemppBookUrl)
+        Next
+        ' The earlier exits return without this decrement.
+        Search_Thri -= 1
+    End Sub
+    ''' <summary>
+    ''' OutStr is reused, but each handler gets its own copy of the structure.
+    ''' </summary>
+    Private Sub SetStatus(ByVal TempBookName As String, ByVal TempBookAct As String, ByVal TempBookUrl As String)
+        OutStr.BookName = TempBookName
+        OutStr.BookAct = TempBookAct
+        OutStr.BookUrl = TempBookUrl
+        RaiseEvent ReturnMsg(OutStr)
+    End Sub
+End Class
