@@ -21,19 +21,19 @@ Public Class BookMark
             Dim BookID As String = n.Name
             ' A book is pruned only when both Config.xml and Book.mdb are missing. Either file
             ' alone keeps it.
-            If Dir("Book\" + BookID + "\Config.xml", FileAttribute.Normal) = "" And Dir("Book\" + BookID + "\Book.mdb", FileAttribute.Normal) = "" Then xmldoc.SelectSingleNode("Root").RemoveChild(n) : xmldoc.Save("Bookmark.xml") : Continue For
-            Dim cxml As New Clsxml("Book\" + BookID + "\Config.xml")
+            If Dir("Book/" + BookID + "/Config.xml", FileAttribute.Normal) = "" And Dir("Book/" + BookID + "/Book.mdb", FileAttribute.Normal) = "" Then xmldoc.SelectSingleNode("Root").RemoveChild(n) : xmldoc.Save("Bookmark.xml") : Continue For
+            Dim cxml As New Clsxml("Book/" + BookID + "/Config.xml")
             Dim BookName As String = Cfun.HtmlDecode(cxml.GetNodeXml("书籍信息", "书籍名称"))
             Dim ChildNode As Xml.XmlNodeList = n.ChildNodes
             For Each an As Xml.XmlNode In ChildNode
                 ' Each child's text is a chapter ID that names an HTML file in the book folder.
-                Select Case Dir("Book\" + BookID + "\" + an.InnerText + ".html", FileAttribute.Normal)
+                Select Case Dir("Book/" + BookID + "/" + an.InnerText + ".html", FileAttribute.Normal)
                     Case ""
                         n.RemoveChild(an)
                         xmldoc.Save("Bookmark.xml")
                     Case Else
                         Dim ca As New ClsAccess
-                        ca.Open(Application.StartupPath + "\Book\" + BookID + "\Book.mdb")
+                        ca.Open(Application.StartupPath + "/Book/" + BookID + "/Book.mdb")
                         ' The round trip through Integer puts only a number into the query text.
                         ' Non-numeric text throws here.
                         Dim DR As System.Data.OleDb.OleDbDataReader = ca.Read("Select * From BookList where ID=" + CStr(CInt(an.InnerText)))
@@ -71,7 +71,7 @@ Public Class BookMark
         SysFunction.Show_BookName = DataGridView1.CurrentRow.Cells("书籍名称").Value
 
         Main.目前正在浏览.Text = "目前正在浏览：书籍-" + Show_BookName
-        Main.内容.Navigate(Application.StartupPath + "\Book\" + Show_BookPath + "\" & Me.DataGridView1.CurrentRow.Cells("ID").Value & ".html")
+        Main.内容.Navigate(Application.StartupPath + "/Book/" + Show_BookPath + "/" & Me.DataGridView1.CurrentRow.Cells("ID").Value & ".html")
         Main.LoadBookList(Show_BookPath)
         Me.Close()
     End Sub

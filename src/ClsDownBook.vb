@@ -10,19 +10,19 @@ Public Class ClsDownBook
     '开始任务
 
     Public Sub Start(ByVal IsStop As String)
-        If SysFunction.Down_IsOff = IsStop.ToString Then
+        If SysFunction.Down_IsOff <> IsStop.ToString Then
             Exit Sub
         End If
         Try
 
             '判断下载任务
-            If Dir("Temp\TempDownBook.xml") = "" Then
+            If Dir("Temp/TempDownBook.xml") = "" Then
                 Exit Sub
             Else
                 '获取下载任务信息
                 Dim TempxmlDoc As New Xml.XmlDocument
                 SyncLock Me
-                    TempxmlDoc.Load("Temp\TempDownBook.xml")
+                    TempxmlDoc.Load("Temp/TempDownBook.xml")
                     Dim RootNode As Xml.XmlNode = TempxmlDoc.SelectSingleNode("Root")
                     Dim down As Xml.XmlNode = RootNode.SelectSingleNode("down")
                     Dim NowDown As Xml.XmlNode = down.FirstChild
@@ -33,7 +33,7 @@ Public Class ClsDownBook
                         RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "正在获取任务...")
                         Path = NowDown.Name
                         down.RemoveChild(NowDown)
-                        TempxmlDoc.Save("Temp\TempDownBook.xml")
+                        TempxmlDoc.Save("Temp/TempDownBook.xml")
 
                     End If
                 End SyncLock
@@ -51,12 +51,12 @@ Public Class ClsDownBook
     '开始下载一本书
     Private Sub DownBookOne()
         Try
-            If Dir("Book\" & Path & "\Config.xml") = "" Then
+            If Dir("Book/" & Path & "/Config.xml") = "" Then
                 Exit Sub
             End If
-            Dim xmlBook As New Clsxml("Book\" & Path & "\Config.xml")
+            Dim xmlBook As New Clsxml("Book/" & Path & "/Config.xml")
             Dim ActName As String = xmlBook.GetNodeXml("书籍信息", "采集规则")
-            Dim XmlAct As New Clsxml("ActConfig\" & ActName & "\采集规则.xml")
+            Dim XmlAct As New Clsxml("ActConfig/" & ActName & "/采集规则.xml")
             Dim BookName As String = xmlBook.GetNodeXml("书籍信息", "书籍名称")
             Dim BookUrl As String
             Dim BookListUrl As String
@@ -70,7 +70,7 @@ Public Class ClsDownBook
 
             '更新书籍目录
             RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "正在更新书籍目录")
-            DownDs.Open("Book\" & Path & "\Book.mdb")
+            DownDs.Open("Book/" & Path & "/Book.mdb")
             Isok = DownBookVol(BookName, BookListUrl, ActName, XmlAct)
             If Isok = False Then
                 Exit Sub
@@ -131,13 +131,13 @@ Public Class ClsDownBook
                 Return "Errr"
             End If
             Dim BookInfo(8) As String
-            BookInfo(0) = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍名称开始"), XmlAct.GetNodeXml("书页规则", "书籍名称结束"), XmlAct.GetNodeXml("书页规则", "包含书名标签")), "ActConfig\" & ActName & "\书籍名称过滤.xml"))
+            BookInfo(0) = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍名称开始"), XmlAct.GetNodeXml("书页规则", "书籍名称结束"), XmlAct.GetNodeXml("书页规则", "包含书名标签")), "ActConfig/" & ActName & "/书籍名称过滤.xml"))
             If BookInfo(0) = "Errr" Or BookInfo(0) = "" Then
                 RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "书籍名称：" & "获取出错")
             Else
                 RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "书籍名称：" & BookInfo(0))
             End If
-            BookInfo(4) = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍作者开始"), XmlAct.GetNodeXml("书页规则", "书籍作者结束"), XmlAct.GetNodeXml("书页规则", "包含作者标签")), "ActConfig\" & ActName & "\书籍作者过滤.xml"))
+            BookInfo(4) = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍作者开始"), XmlAct.GetNodeXml("书页规则", "书籍作者结束"), XmlAct.GetNodeXml("书页规则", "包含作者标签")), "ActConfig/" & ActName & "/书籍作者过滤.xml"))
             If BookInfo(4) = "Errr" Or BookInfo(4) = "" Then
                 RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "书籍作者：" & "获取出错")
             Else
@@ -146,7 +146,7 @@ Public Class ClsDownBook
                 BookInfo(4) = Trim(SysFunction.Cfun.ReplaceSame(BookInfo(4), "&nbsp;"))
                 RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "书籍作者：" & BookInfo(4))
             End If
-            BookInfo(5) = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍封面开始"), XmlAct.GetNodeXml("书页规则", "书籍封面结束"), XmlAct.GetNodeXml("书页规则", "包含封面标签")), "ActConfig\" & ActName & "\书籍封面过滤.xml"))
+            BookInfo(5) = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍封面开始"), XmlAct.GetNodeXml("书页规则", "书籍封面结束"), XmlAct.GetNodeXml("书页规则", "包含封面标签")), "ActConfig/" & ActName & "/书籍封面过滤.xml"))
             If BookInfo(5) = "Errr" Or BookInfo(5) = "" Then
                 RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "书籍封面：" & "获取出错")
             Else
@@ -156,7 +156,7 @@ Public Class ClsDownBook
                 Dim Imgexp As String = SysFunction.Cfun.ExtractionFileFormat(BookInfo(5))
                 Dim IsDownOk As Boolean
                 If InStr("jpg|bmp|gif", Imgexp.ToLower) Then
-                    IsDownOk = SysFunction.Cfil.DownWebFile(BookInfo(5), "Book\" & Path & "\Frontc." & Imgexp)
+                    IsDownOk = SysFunction.Cfil.DownWebFile(BookInfo(5), "Book/" & Path & "/Frontc." & Imgexp)
                     If IsDownOk = True Then
                         BookInfo(5) = "Frontc." & Imgexp
                     Else
@@ -169,7 +169,7 @@ Public Class ClsDownBook
                 End If
                 RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "书籍封面：" & BookInfo(5))
             End If
-            BookInfo(6) = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍状态开始"), XmlAct.GetNodeXml("书页规则", "书籍状态结束"), XmlAct.GetNodeXml("书页规则", "包含状态标签")), "ActConfig\" & ActName & "\书籍状态过滤.xml"))
+            BookInfo(6) = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍状态开始"), XmlAct.GetNodeXml("书页规则", "书籍状态结束"), XmlAct.GetNodeXml("书页规则", "包含状态标签")), "ActConfig/" & ActName & "/书籍状态过滤.xml"))
             If BookInfo(6) = "Errr" Or BookInfo(6) = "" Then
                 RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "书籍状态：" & "获取出错")
             Else
@@ -179,7 +179,7 @@ Public Class ClsDownBook
                 RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "书籍状态：" & BookInfo(6))
             End If
             If XmlAct.GetNodeXml("书页规则", "目录在同一页") = "False" Then
-                BookInfo(1) = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍目录开始"), XmlAct.GetNodeXml("书页规则", "书籍目录结束"), "False"), "ActConfig\" & ActName & "\书籍目录过滤.xml"))
+                BookInfo(1) = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍目录开始"), XmlAct.GetNodeXml("书页规则", "书籍目录结束"), "False"), "ActConfig/" & ActName & "/书籍目录过滤.xml"))
             Else
                 BookInfo(1) = Url
             End If
@@ -192,7 +192,7 @@ Public Class ClsDownBook
                 BookInfo(1) = SysFunction.Cfun.ReplaceStr(Trim(BookInfo(1)), "&nbsp;", "")
                 RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "书籍列表地址：" & BookInfo(1))
             End If
-            BookInfo(3) = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍简介开始"), XmlAct.GetNodeXml("书页规则", "书籍简介结束"), XmlAct.GetNodeXml("书页规则", "包含简介标签")), "ActConfig\" & ActName & "\书籍简介过滤.xml"))
+            BookInfo(3) = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍简介开始"), XmlAct.GetNodeXml("书页规则", "书籍简介结束"), XmlAct.GetNodeXml("书页规则", "包含简介标签")), "ActConfig/" & ActName & "/书籍简介过滤.xml"))
             If BookInfo(3) = "Errr" Or BookInfo(3) = "" Then
                 RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "书籍简介：" & "获取出错")
             Else
@@ -241,7 +241,7 @@ Public Class ClsDownBook
                 TempVol = Split(TempCode, XmlAct.GetNodeXml("目录规则", "分卷分割"))
                 Dim i As Integer
                 For i = 1 To UBound(TempVol)
-                    VolName = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempVol(i), XmlAct.GetNodeXml("目录规则", "卷名开始"), XmlAct.GetNodeXml("目录规则", "卷名结束"), XmlAct.GetNodeXml("目录规则", "包含分卷标签")), "ActConfig\" & ActName & "\分卷名称过滤.xml"))
+                    VolName = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempVol(i), XmlAct.GetNodeXml("目录规则", "卷名开始"), XmlAct.GetNodeXml("目录规则", "卷名结束"), XmlAct.GetNodeXml("目录规则", "包含分卷标签")), "ActConfig/" & ActName & "/分卷名称过滤.xml"))
                     If InStr(VolName, BookName) Then
                         VolName = VolName.Replace(BookName, "")
                     End If
@@ -296,7 +296,7 @@ Public Class ClsDownBook
 
         For i = 1 To UBound(TempList)
 
-            ListName = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempList(i), XmlAct.GetNodeXml("目录规则", "章节名称开始"), XmlAct.GetNodeXml("目录规则", "章节名称结束"), XmlAct.GetNodeXml("目录规则", "包含章名标签")), "ActConfig\" & ActName & "\章节名称过滤.xml"))
+            ListName = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempList(i), XmlAct.GetNodeXml("目录规则", "章节名称开始"), XmlAct.GetNodeXml("目录规则", "章节名称结束"), XmlAct.GetNodeXml("目录规则", "包含章名标签")), "ActConfig/" & ActName & "/章节名称过滤.xml"))
             If InStr(ListName, VolName) Then
                 ListName = ListName.Replace(VolName, "")
             End If
@@ -312,7 +312,7 @@ Public Class ClsDownBook
                 Continue For
             End If
 
-            TempUrl = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempList(i), XmlAct.GetNodeXml("目录规则", "章节地址开始"), XmlAct.GetNodeXml("目录规则", "章节地址结束"), XmlAct.GetNodeXml("目录规则", "包含章链标签")), "ActConfig\" & ActName & "\章节地址过滤.xml"))
+            TempUrl = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempList(i), XmlAct.GetNodeXml("目录规则", "章节地址开始"), XmlAct.GetNodeXml("目录规则", "章节地址结束"), XmlAct.GetNodeXml("目录规则", "包含章链标签")), "ActConfig/" & ActName & "/章节地址过滤.xml"))
 
             If InStr(TempUrl, "/") Then
                 '提取绝对地址
@@ -353,7 +353,7 @@ Public Class ClsDownBook
 
         If ListSQL.HasRows Then
             Dim ContentHtml As String
-            ContentHtml = SysFunction.Cfil.ReadTxt("Mode\Content.html", "GB2312")
+            ContentHtml = SysFunction.Cfil.ReadTxt("Mode/Content.html", "GB2312")
             Dim TempContent As String
             Do While ListSQL.Read()
                 If SysFunction.Down_IsOff = "Stop" Then
@@ -387,10 +387,10 @@ Public Class ClsDownBook
                 NextID.Close()
 
 
-                SysFunction.Cfil.SaveTxt("Book\" & Path & "\" & ListSQL("ID") & ".html", TempContent, "GB2312")
+                SysFunction.Cfil.SaveTxt("Book/" & Path & "/" & ListSQL("ID") & ".html", TempContent, "GB2312")
 
                 '生成预约下载TXT
-                SysFunction.Cfil.SaveTxt("Book\" & Path & "\" & ListSQL("ID") & ".txt", "document.write('对不起！你查看的章节没有下载');", "GB2312")
+                SysFunction.Cfil.SaveTxt("Book/" & Path & "/" & ListSQL("ID") & ".txt", "document.write('对不起！你查看的章节没有下载');", "GB2312")
             Loop
         End If
         ListSQL.Close()
@@ -414,14 +414,14 @@ Public Class ClsDownBook
                 RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "→×")
                 Exit Sub
             End If
-            Content = SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("正文规则", "章节内容开始"), XmlAct.GetNodeXml("正文规则", "章节内容结束"), "False"), "ActConfig\" & ActName & "\章节内容过滤.xml")
+            Content = SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("正文规则", "章节内容开始"), XmlAct.GetNodeXml("正文规则", "章节内容结束"), "False"), "ActConfig/" & ActName & "/章节内容过滤.xml")
             If Content = "Errr" Or Content = "" Then
                 RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "→×")
                 Exit Sub
             End If
             '下载文本与图片
             Try
-                If SysFunction.Cini.Getini("Config", "IsDownTxt", "Yes", Application.StartupPath & "\Config.ini") = "Yes" Then
+                If SysFunction.Cini.Getini("Config", "IsDownTxt", "Yes", Application.StartupPath & "/Config.ini") = "Yes" Then
                     xmlcontent = DownTXTContent(Content, ActName)
                     If xmlcontent = "Errr" Then
                         RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "→▲" & "TXT章节下载失败")
@@ -431,7 +431,7 @@ Public Class ClsDownBook
                     End If
 
                 End If
-                If SysFunction.Cini.Getini("Config", "IsDownImg", "Yes", Application.StartupPath & "\Config.ini") = "Yes" Then
+                If SysFunction.Cini.Getini("Config", "IsDownImg", "Yes", Application.StartupPath & "/Config.ini") = "Yes" Then
                     contentcode = DownImgContent(Content, BodyUrl, XmlAct)
                     If contentcode = "Errr" Then
                         RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "→▲" & "图片下载失败")
@@ -445,7 +445,7 @@ Public Class ClsDownBook
                 RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "→▲" & "图文识别出错")
             End Try
 
-            Content = SysFunction.Cfun.BadWordReplace(Content, "ActConfig\" & ActName & "\章节内容过滤.xml")
+            Content = SysFunction.Cfun.BadWordReplace(Content, "ActConfig/" & ActName & "/章节内容过滤.xml")
             '后期检测章节是否符合标准从而判断是否为VIP章节
             If (XmlAct.GetNodeXml("正文规则", "VIP章节标识") <> Nothing And XmlAct.GetNodeXml("正文规则", "VIP章节标识") <> "") And InStr(Content, XmlAct.GetNodeXml("正文规则", "VIP章节标识")) Then
                 Content = "对不起！此章为VIP章节，无法下载。"
@@ -453,7 +453,7 @@ Public Class ClsDownBook
             Else
                 IsDown = 11
             End If
-            SysFunction.Cfil.SaveTxt("Book\" & Path & "\" & BodyID & ".txt", "document.write('" & SysFunction.Cfun.unhtmllist(Content) & "');", "GB2312")
+            SysFunction.Cfil.SaveTxt("Book/" & Path & "/" & BodyID & ".txt", "document.write('" & SysFunction.Cfun.unhtmllist(Content) & "');", "GB2312")
             '更新数据库
             DownDs.Written("Update BookList Set IsDown=" & IsDown & ",IsImg=" & IsImg & ",IsTxt=" & IsTxt & " Where ID=" & BodyID)
             RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "→√")
@@ -477,14 +477,14 @@ Public Class ClsDownBook
             Dim r As New Regex("(?is)<script.*?src=(['""]?)([^\s'"">]+\.(?:txt))\1[^>]*>")
             Dim m As Match = r.Match(TempCode)
             Do While m.Success
-                Dim XmlActT As New Clsxml("ActConfig\" & ActName & "\采集规则.xml")
+                Dim XmlActT As New Clsxml("ActConfig/" & ActName & "/采集规则.xml")
                 Dim ImgUrl As String = m.Groups(2).Value
                 Dim TxnName As String = SysFunction.Cfun.FormatName
-                If SysFunction.Cfil.DownWebFile(ImgUrl, "Temp\TempTXT\" & TxnName & ".txt") = True Then
-                    Dim TempVol As String = SysFunction.Cfil.ReadTxt("Temp\TempTXT\" & TxnName & ".txt", XmlActT.GetNodeXml("正文规则", "TXT文件编码"))
+                If SysFunction.Cfil.DownWebFile(ImgUrl, "Temp/TempTXT/" & TxnName & ".txt") = True Then
+                    Dim TempVol As String = SysFunction.Cfil.ReadTxt("Temp/TempTXT/" & TxnName & ".txt", XmlActT.GetNodeXml("正文规则", "TXT文件编码"))
                     TempVol = SysFunction.Cfun.ReplaceStr(TempVol, "document.write('", "")
                     TempVol = SysFunction.Cfun.ReplaceStr(TempVol, "');", "")
-                    SysFunction.Cfil.DelFile("Temp\TempTxT\" & TxnName & ".txt")
+                    SysFunction.Cfil.DelFile("Temp/TempTXT/" & TxnName & ".txt")
                     TempCode = TempCode.Replace(ImgUrl, TempVol)
                     TempCode = SysFunction.Cfun.ReplaceStr(TempCode, XmlActT.GetNodeXml("正文规则", "TXT调用开始"), "")
                     TempCode = SysFunction.Cfun.ReplaceStr(TempCode, XmlActT.GetNodeXml("正文规则", "TXT调用结束"), "")
@@ -520,7 +520,7 @@ Public Class ClsDownBook
                 End If
                 Dim Imgexp As String = SysFunction.Cfun.ExtractionFileFormat(SaveImg)
                 If InStr("jpg|bmp|gif", Imgexp.ToLower) Then
-                    If SysFunction.Cfil.DownWebFile(SaveImg, "Book\" & Path & "\" & FormatNames & "." & Imgexp) = True Then
+                    If SysFunction.Cfil.DownWebFile(SaveImg, "Book/" & Path & "/" & FormatNames & "." & Imgexp) = True Then
                         TempCode = TempCode.Replace("'" & matchString & "'", """" & FormatNames & "." & Imgexp & """")
                         TempCode = TempCode.Replace(matchString, FormatNames & "." & Imgexp)
                     Else
@@ -542,8 +542,8 @@ Public Class ClsDownBook
     Public Function HtmlBookPage(ByVal Path As String) As Boolean
         Try
             Dim HtmlCode As String
-            HtmlCode = SysFunction.Cfil.ReadTxt("Mode\Bookinfo.html", "GB2312")
-            Dim xmlconfig As New Clsxml("Book\" & Path & "\Config.xml")
+            HtmlCode = SysFunction.Cfil.ReadTxt("Mode/Bookinfo.html", "GB2312")
+            Dim xmlconfig As New Clsxml("Book/" & Path & "/Config.xml")
             HtmlCode = SysFunction.Cfun.ReplaceStr(HtmlCode, "[$书籍名称$]", SysFunction.Cfun.HtmlDecode(xmlconfig.GetNodeXml("书籍信息", "书籍名称")))
             HtmlCode = SysFunction.Cfun.ReplaceStr(HtmlCode, "[$作者$]", SysFunction.Cfun.HtmlDecode(xmlconfig.GetNodeXml("书籍信息", "书籍作者")))
             HtmlCode = SysFunction.Cfun.ReplaceStr(HtmlCode, "[$内容简介$]", SysFunction.Cfun.HtmlDecode(xmlconfig.GetNodeXml("书籍信息", "书籍简介")))
@@ -572,7 +572,7 @@ Public Class ClsDownBook
             HtmlCode = SysFunction.Cfun.ReplaceStr(HtmlCode, "[$书籍目录$]", Content)
             Vol.Close()
 
-            SysFunction.Cfil.SaveTxt("Book\" & Path & "\Bookinfo.html", HtmlCode, "GB2312")
+            SysFunction.Cfil.SaveTxt("Book/" & Path & "/Bookinfo.html", HtmlCode, "GB2312")
             Return True
         Catch ex As Exception
             MsgBox(ex.ToString)

@@ -34,7 +34,7 @@ Public Class FilterList
 
         Dim chlidenodes As XmlNodeList
         Dim chlidenode As XmlNode
-        xmlDoc.Load("ActConfig\" & EName & "\" & Etemp & ".xml")
+        xmlDoc.Load("ActConfig/" & EName & "/" & Etemp & ".xml")
 
         nodes = xmlDoc.SelectSingleNode("Root").ChildNodes
 
@@ -78,7 +78,7 @@ Public Class FilterList
         If objb_Click = Windows.Forms.DialogResult.OK Then
             ' This local TempID hides the field, so deleting leaves the field's value unchanged.
             Dim TempID As String = CType(DataGridView1.CurrentRow.Cells("ID").Value, String)
-            Dim Xmlclass As New Clsxml("ActConfig\" & EName & "\" & Etemp & ".xml")
+            Dim Xmlclass As New Clsxml("ActConfig/" & EName & "/" & Etemp & ".xml")
             Xmlclass.DelNodeXml(TempID)
             ' Reloading shows the file after the delete and rechecks the button state.
             Call Load_List()

@@ -398,12 +398,14 @@ Partial Class Main
         '
         '工具栏ToolStripMenuItem
         '
+        Me.工具栏ToolStripMenuItem.Checked = True
         Me.工具栏ToolStripMenuItem.Name = "工具栏ToolStripMenuItem"
         Me.工具栏ToolStripMenuItem.Size = New System.Drawing.Size(124, 22)
         Me.工具栏ToolStripMenuItem.Text = "工具栏"
         '
         '章节列表ToolStripMenuItem
         '
+        Me.章节列表ToolStripMenuItem.Checked = True
         Me.章节列表ToolStripMenuItem.Name = "章节列表ToolStripMenuItem"
         Me.章节列表ToolStripMenuItem.Size = New System.Drawing.Size(124, 22)
         Me.章节列表ToolStripMenuItem.Text = "章节列表"

@@ -17,20 +17,21 @@ Public Class Main
         内容.Navigate("about:blank")
         内容.WebBrowserShortcutsEnabled = False
 
-        Cfil.AddFolder(Application.StartupPath & "\Temp\TempTXT")
-        Cfil.AddFolder(Application.StartupPath & "\Temp\HtmlCode")
+        Cfil.AddFolder(Application.StartupPath & "/Temp/TempTXT")
+        Cfil.AddFolder(Application.StartupPath & "/Temp/HtmlCode")
         My.Application.DoEvents()
 
 
         LoadBookShelf()
-        版本.Text = "当前版本：" & Cini.Getini("Config", "Version", "V1.0", Application.StartupPath & "\Config.ini")
-        If Cini.Getini("Config", "ShowLastUrl", "No", Application.StartupPath & "\Config.ini") = "Yes" Then
+        If Cini.Getini("Config", "AutoUpBook", "No", Application.StartupPath & "/Config.ini") = "Yes" Then UpBookAll()
+        版本.Text = "当前版本：" & Cini.Getini("Config", "Version", "V1.0", Application.StartupPath & "/Config.ini")
+        If Cini.Getini("Config", "ShowLastUrl", "No", Application.StartupPath & "/Config.ini") = "Yes" Then
             Dim LastUrl As String
-            LastUrl = Cini.Getini("Config", "LastUrl", "BookShelf", Application.StartupPath & "\User.ini")
+            LastUrl = Cini.Getini("Config", "LastUrl", "BookShelf", Application.StartupPath & "/User.ini")
             If LastUrl <> "BookShelf" Then
-                Show_BookPath = Cini.Getini("Config", "LastBookPath", "", Application.StartupPath & "\User.ini")
-                If Dir(Show_BookPath) <> "" Then
-                    Show_BookName = Cini.Getini("Config", "LastBookName", "", Application.StartupPath & "\User.ini")
+                Show_BookPath = Cini.Getini("Config", "LastBookPath", "", Application.StartupPath & "/User.ini")
+                If Dir("Book/" & Show_BookPath, FileAttribute.Directory) <> "" Then
+                    Show_BookName = Cini.Getini("Config", "LastBookName", "", Application.StartupPath & "/User.ini")
                     目前正在浏览.Text = "目前正在浏览：书籍-" & Show_BookName
                     内容.Navigate(LastUrl)
                     LoadBookList(Show_BookPath)
@@ -62,7 +63,7 @@ Public Class Main
     End Sub
     Private Sub 导航_停止_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 导航_停止.Click
         Down_IsOff = "Stop"
-        Cfil.DelFile(Application.StartupPath & "\Temp\TempDownBook.xml")
+        Cfil.DelFile(Application.StartupPath & "/Temp/TempDownBook.xml")
     End Sub
     Private Sub 导航_设置_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 导航_设置.Click
         SysConfig.ShowDialog()
@@ -77,14 +78,14 @@ Public Class Main
     '--------------更新-----------------
     Public Sub UpBookAll()
         Dim ListInof As New IO.DirectoryInfo("Book")
-        Dim TempXml As New Clsxml("Temp\TempDownBook.xml")
+        Dim TempXml As New Clsxml("Temp/TempDownBook.xml")
         For Each BookFolder As IO.DirectoryInfo In ListInof.GetDirectories()
             TempXml.AddAppNode("down", BookFolder.Name, "down")
         Next
         DownBook()
     End Sub
     Public Sub UpBookOne(ByVal path As String)
-        Dim TempXml As New Clsxml("Temp\TempDownBook.xml")
+        Dim TempXml As New Clsxml("Temp/TempDownBook.xml")
         TempXml.AddAppNode("down", path, "down")
         DownBook()
     End Sub
@@ -121,10 +122,10 @@ Public Class Main
                 DownThr(i).Join()
             Next
             Down_IsOff = "Stop"
-            Cfil.DelFile(Application.StartupPath & "\Temp\TempDownBook.xml")
+            Cfil.DelFile(Application.StartupPath & "/Temp/TempDownBook.xml")
             导航_更新.Visible = True
             导航_停止.Visible = False
-            Me.BeginInvoke(New EventHandler(AddressOf SetStatus), New Object() {"-|-|书籍下载结束"})
+            Me.BeginInvoke(New EventHandler(AddressOf SetStatus), New Object() {"-|-|书籍下载结束", EventArgs.Empty})
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -136,7 +137,7 @@ Public Class Main
         If TempStatus = "UpBookShelf" Then
             LoadBookShelf()
         Else
-            Me.BeginInvoke(New EventHandler(AddressOf SetStatus), New Object() {nReturn})
+            Me.BeginInvoke(New EventHandler(AddressOf SetStatus), New Object() {nReturn, EventArgs.Empty})
         End If
     End Sub
     Public Sub SetStatus(ByVal TempStatus As Object, ByVal e As EventArgs)
@@ -161,7 +162,7 @@ Public Class Main
         OutBookThr.Start(OutList)
     End Sub
     Private Sub MyOutBook_MyEvent(ByVal nReturn As String) Handles MyOutBook.ReturnMsg
-        Me.BeginInvoke(New EventHandler(AddressOf SetStatus2), New Object() {nReturn})
+        Me.BeginInvoke(New EventHandler(AddressOf SetStatus2), New Object() {nReturn, EventArgs.Empty})
     End Sub
     Public Sub SetStatus2(ByVal TempStatus As Object, ByVal e As EventArgs)
         ToolStripStatusLabel4.Text = CStr(TempStatus)
@@ -176,12 +177,12 @@ Public Class Main
         UpTools()
         目前正在浏览.Text = "目前正在浏览：藏书架"
         Dim sTemp As String
-        Dim mCode As String = Cfil.ReadTxt("Mode\BookShelf.html", "GB2312")
-        Dim bCode As String = Cfil.ReadTxt("Mode\BookShelfBook.html", "GB2312")
+        Dim mCode As String = Cfil.ReadTxt("Mode/BookShelf.html", "GB2312")
+        Dim bCode As String = Cfil.ReadTxt("Mode/BookShelfBook.html", "GB2312")
         Dim ListInof As New IO.DirectoryInfo("Book")
         sTemp = ""
         For Each BookFolder As IO.DirectoryInfo In ListInof.GetDirectories()
-            Dim TempXml As New Clsxml("Book\" & BookFolder.Name & "\Config.xml")
+            Dim TempXml As New Clsxml("Book/" & BookFolder.Name & "/Config.xml")
             sTemp += Cfun.ReplaceStr(bCode, "[$书籍名称$]", TempXml.GetNodeXml("书籍信息", "书籍名称"))
             sTemp = Cfun.ReplaceStr(sTemp, "[$封面$]", TempXml.GetNodeXml("书籍信息", "书籍封面"))
             sTemp = Cfun.ReplaceStr(sTemp, "[$书籍作者$]", TempXml.GetNodeXml("书籍信息", "书籍作者"))
@@ -194,27 +195,27 @@ Public Class Main
     End Sub
     '--------------显示书籍-----------------
     Sub ShowBookPage(ByVal Path As String)
-        Show_MainPage = Application.StartupPath & "\Book\" & Path & "\Bookinfo.html"
+        Show_MainPage = Application.StartupPath & "/Book/" & Path & "/Bookinfo.html"
         Show_BookPath = Path
         Show_BookUpID = Nothing
         Show_BookID = Nothing
         Show_BookDownID = Nothing
         UpTools()
-        Dim TempXml As New Clsxml("Book\" & Path & "\Config.xml")
+        Dim TempXml As New Clsxml("Book/" & Path & "/Config.xml")
         Show_BookName = Cfun.HtmlDecode(TempXml.GetNodeXml("书籍信息", "书籍名称"))
         目前正在浏览.Text = "目前正在浏览：书籍-" & Show_BookName
-        内容.Navigate(Application.StartupPath & "\Book\" & Path & "\Bookinfo.html")
+        内容.Navigate(Application.StartupPath & "/Book/" & Path & "/Bookinfo.html")
         LoadBookList(Path)
     End Sub
     Sub SetBookPage(ByVal upid As String, ByVal thisid As String, ByVal downid As String)
-        Show_MainPage = Application.StartupPath & "\Book\" & Show_BookPath & "\" & thisid & ".html"
+        Show_MainPage = Application.StartupPath & "/Book/" & Show_BookPath & "/" & thisid & ".html"
         Show_BookUpID = upid
         Show_BookID = thisid
         Show_BookDownID = downid
         UpTools()
         If Show_BookID <> "Bookinfo" Then
             Dim data As New ClsAccess
-            data.Open("Book\" & Show_BookPath & "\Book.mdb")
+            data.Open("Book/" & Show_BookPath & "/Book.mdb")
             data.Written("Update BookList Set IsNew='99' where ID=" & Val(thisid))
             data.Close()
             For i = 0 To BookList.Rows.Count - 1
@@ -237,7 +238,7 @@ Public Class Main
     Sub LoadBookList(ByVal Path As String)
         BookList.Rows.Clear()
         Dim data As New ClsAccess
-        data.Open(Application.StartupPath & "\Book\" & Path & "\Book.mdb")
+        data.Open(Application.StartupPath & "/Book/" & Path & "/Book.mdb")
         Dim rec1 As OleDb.OleDbDataReader = data.Read("Select * From BookVol Order by Sort Asc")
         If rec1.HasRows Then
             While rec1.Read
@@ -277,7 +278,7 @@ Public Class Main
     '--------------删除书籍-----------------
     Function DelBook(ByVal BookPath As String) As Boolean
         On Error Resume Next
-        Cfil.DelFolder("Book\" & BookPath)
+        Cfil.DelFolder("Book/" & BookPath)
         LoadBookShelf()
     End Function
     Private Sub BookList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BookList.Click
@@ -291,7 +292,7 @@ Public Class Main
             Dim TempPath As String
             TempID = BookList.CurrentRow.Cells("ID").Value
             TempPath = BookList.CurrentRow.Cells("Path").Value
-            内容.Navigate(Application.StartupPath & "\Book\" & TempPath & "\" & TempID & ".html")
+            内容.Navigate(Application.StartupPath & "/Book/" & TempPath & "/" & TempID & ".html")
         End If
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
@@ -302,10 +303,10 @@ Public Class Main
         If Show_BookUpID <> Nothing And Show_BookDownID <> Nothing Then
 
             If e.KeyCode = Keys.Left Then
-                内容.Navigate(Application.StartupPath & "\Book\" & Show_BookPath & "\" & Show_BookUpID & ".html")
+                内容.Navigate(Application.StartupPath & "/Book/" & Show_BookPath & "/" & Show_BookUpID & ".html")
             End If
             If e.KeyCode = Keys.Right Then
-                内容.Navigate(Application.StartupPath & "\Book\" & Show_BookPath & "\" & Show_BookDownID & ".html")
+                内容.Navigate(Application.StartupPath & "/Book/" & Show_BookPath & "/" & Show_BookDownID & ".html")
             End If
         End If
     End Sub
@@ -426,15 +427,15 @@ Public Class Main
     End Sub
 
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
-        内容.Navigate(Application.StartupPath & "\Book\" & Show_BookPath & "\Bookinfo.html")
+        内容.Navigate(Application.StartupPath & "/Book/" & Show_BookPath & "/Bookinfo.html")
     End Sub
 
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
-        内容.Navigate(Application.StartupPath & "\Book\" & Show_BookPath & "\" & Show_BookUpID & ".html")
+        内容.Navigate(Application.StartupPath & "/Book/" & Show_BookPath & "/" & Show_BookUpID & ".html")
     End Sub
 
     Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
-        内容.Navigate(Application.StartupPath & "\Book\" & Show_BookPath & "\" & Show_BookDownID & ".html")
+        内容.Navigate(Application.StartupPath & "/Book/" & Show_BookPath & "/" & Show_BookDownID & ".html")
     End Sub
 
 End Class

@@ -19,7 +19,7 @@ Public Class OutBook
         Dim XmlObj As Clsxml
 
         For Each di_B In di_A.GetDirectories
-            XmlObj = New Clsxml("Book\" & di_B.Name & "\Config.xml")
+            XmlObj = New Clsxml("Book/" & di_B.Name & "/Config.xml")
             ' Values follow the grid's column order, ending with the hidden folder name that
             ' Button1_Click reads back.
             DataGridView1.Rows.Add(False, SysFunction.Cfun.HtmlDecode(XmlObj.GetNodeXml("书籍信息", "书籍名称")), SysFunction.Cfun.HtmlDecode(XmlObj.GetNodeXml("书籍信息", "书籍作者")), SysFunction.Cfun.HtmlDecode(XmlObj.GetNodeXml("书籍信息", "书籍状态")), di_B.Name)

@@ -22,7 +22,7 @@ Public Class SkinRead
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Files with the same name in Default are overwritten; files only in Default stay.
-        My.Computer.FileSystem.CopyDirectory("Skin\" & Me.DataGridView1.CurrentRow.Cells("模版名称").Value, "Skin\Default", True)
+        My.Computer.FileSystem.CopyDirectory("Skin/" & Me.DataGridView1.CurrentRow.Cells("模版名称").Value, "Skin/Default", True)
         MsgBox("阅读模板设置成功！")
     End Sub
 End Class

@@ -28,10 +28,10 @@ Module SysFunction
 
     Public Sub SysClose() '系统关闭
         ' Options are read from Config.ini but the last page and book are written to User.ini.
-        If Cini.Getini("Config", "ShowLastUrl", "No", Application.StartupPath & "\Config.ini") = "Yes" Then
-            Cini.Writeini("Config", "LastUrl", Show_MainPage, Application.StartupPath & "\User.ini")
-            Cini.Writeini("Config", "LastBookPath", Show_BookPath, Application.StartupPath & "\User.ini")
-            Cini.Writeini("Config", "LastBookName", Show_BookName, Application.StartupPath & "\User.ini")
+        If Cini.Getini("Config", "ShowLastUrl", "No", Application.StartupPath & "/Config.ini") = "Yes" Then
+            Cini.Writeini("Config", "LastUrl", Show_MainPage, Application.StartupPath & "/User.ini")
+            Cini.Writeini("Config", "LastBookPath", Show_BookPath, Application.StartupPath & "/User.ini")
+            Cini.Writeini("Config", "LastBookName", Show_BookName, Application.StartupPath & "/User.ini")
         End If
     End Sub
     Public Sub SelectTXT(ByVal TxtBox As RichTextBox, ByVal Str As String, ByVal Colors As System.Drawing.Color, ByVal IsOne As Boolean) '文本特殊处理

@@ -10,15 +10,15 @@ Public Class ClsOutBook
             ' The loop starts at 1, so the text before the first "|" is never used. For example,
             ' "|A|B" exports book folders A and B.
             For I As Integer = 1 To UBound(TempArray)
-                Dim MyXmlFile As Clsxml = New Clsxml("Book\" & TempArray(I) & "\Config.xml")
+                Dim MyXmlFile As Clsxml = New Clsxml("Book/" & TempArray(I) & "/Config.xml")
                 Dim TempBookName As String = Cfun.HtmlDecode(MyXmlFile.GetNodeXml("书籍信息", "书籍名称"))
                 RaiseEvent ReturnMsg("0%←" & TempBookName)
-                Dim TempPath As String = "Ebook\" & ToFileName(TempBookName) & ".txt"
+                Dim TempPath As String = "Ebook/" & ToFileName(TempBookName) & ".txt"
                 ' All the writes below append, so an existing file with the same name must be
                 ' deleted first.
                 If Not Dir(TempPath) = "" Then Call Cfil.DelFile(TempPath)
                 My.Computer.FileSystem.WriteAllText(TempPath, TempBookName & vbCrLf, True)
-                Dim MyAccess As ClsAccess = New ClsAccess : Call MyAccess.Open("Book\" & TempArray(I) & "\Book.mdb")
+                Dim MyAccess As ClsAccess = New ClsAccess : Call MyAccess.Open("Book/" & TempArray(I) & "/Book.mdb")
                 ' This counts every chapter, including any whose VolID matches no volume title and
                 ' so never reaches the progress count. If there are no chapters, the loop below
                 ' never runs and nothing is divided by zero.
@@ -27,14 +27,14 @@ Public Class ClsOutBook
                 Dim MyBookVol As OleDb.OleDbDataReader : MyBookVol = MyAccess.Read("Select * From BookVol Order by Sort Asc")
                 If MyBookVol.HasRows Then
                     Do While MyBookVol.Read
-                        My.Computer.FileSystem.WriteAllText(TempPath, Cfun.HtmlDecode(MyBookVol.Item("Title")), True)
+                        My.Computer.FileSystem.WriteAllText(TempPath, Cfun.HtmlDecode(MyBookVol.Item("Title")) & vbCrLf, True)
                         ' Chapters are matched to a volume by its Title, not its ID. Single quotes
                         ' are doubled so titles containing an apostrophe still form valid SQL.
                         Dim MyBookList As OleDb.OleDbDataReader : MyBookList = MyAccess.Read("Select * From BookList Where VolID='" & MyBookVol.Item("Title").ToString.Replace("'", "''") & "' Order by Sort Asc")
                         If MyBookList.HasRows Then
                             Do While MyBookList.Read
-                                My.Computer.FileSystem.WriteAllText(TempPath, Cfun.HtmlDecode(MyBookList.Item("Title")), True)
-                                My.Computer.FileSystem.WriteAllText(TempPath, Cfun.OutBookReplace(Cfil.ReadTxt("Book\" & TempArray(I) & "\" & MyBookList.Item("ID") & ".txt", "GB2312")), True)
+                                My.Computer.FileSystem.WriteAllText(TempPath, Cfun.HtmlDecode(MyBookList.Item("Title")) & vbCrLf, True)
+                                My.Computer.FileSystem.WriteAllText(TempPath, Cfun.OutBookReplace(Cfil.ReadTxt("Book/" & TempArray(I) & "/" & MyBookList.Item("ID") & ".txt", "GB2312")), True)
                                 TempIndex += 1
                                 ' The percentage has no decimals. For example, 3 of 8 chapters
                                 ' shows as "38%".
@@ -75,14 +75,14 @@ Public Class ClsSearch
         ' The search runs only while the global Search_IsOff equals the token passed in. Changing
         ' Search_IsOff stops this worker at its next check.
         If Not Search_IsOff = IsStop Then Exit Sub
-        If Dir("Temp\TempSearchBook.xml") = "" Then Exit Sub
+        If Dir("Temp/TempSearchBook.xml") = "" Then Exit Sub
         Dim MyXmlDoc As System.Xml.XmlDocument = New System.Xml.XmlDocument
         Dim TempActName As String
         Dim TempSearchKey As String
         ' Loading, removing the first entry and saving happen under one lock, so two calls on this
         ' instance cannot take the same queue entry.
         SyncLock Me
-            Call MyXmlDoc.Load("Temp\TempSearchBook.xml")
+            Call MyXmlDoc.Load("Temp/TempSearchBook.xml")
             Dim MyRoot As Xml.XmlNode : MyRoot = MyXmlDoc.SelectSingleNode("Root")
             Dim MyParentNode As Xml.XmlNode : MyParentNode = MyRoot.SelectSingleNode("Search")
             Dim MyChildNode As Xml.XmlNode : MyChildNode = MyParentNode.FirstChild
@@ -90,7 +90,7 @@ Public Class ClsSearch
             TempActName = MyChildNode.Name
             TempSearchKey = MyChildNode.InnerText
             Call MyParentNode.RemoveChild(MyChildNode)
-            Call MyXmlDoc.Save("Temp\TempSearchBook.xml")
+            Call MyXmlDoc.Save("Temp/TempSearchBook.xml")
         End SyncLock
         Call SearchBookOne(TempActName, TempSearchKey)
         ' Each call recurses once per queued entry until the queue is empty or the token no longer
@@ -100,26 +100,26 @@ Public Class ClsSearch
 
     Private Sub SearchBookOne(ByVal ActName As String, ByVal SearchKey As String)
         Dim XmlFile As Clsxml
-        XmlFile = New Clsxml("ActConfig\" & ActName & "\采集规则.xml")
+        XmlFile = New Clsxml("ActConfig/" & ActName & "/采集规则.xml")
         If Not Search_IsOff = IsStop.ToString Then Exit Sub
         Dim SearchUrl As String = XmlFile.GetNodeXml("搜索规则", "搜书地址").Replace("{$Key$}", HttpUtility.UrlEncode(Trim(SearchKey), System.Text.Encoding.GetEncoding(XmlFile.GetNodeXml("搜索规则", "编码"))))
         Dim SearchListHtmlCode As String = CCod.GetCode(SearchUrl, XmlFile.GetNodeXml("搜索规则", "编码"), XmlFile.GetNodeXml("搜索规则", "超时时间"), XmlFile.GetNodeXml("搜索规则", "搜索预加载"))
         ' "Errr" is the failure value returned by fetching and extracting.
-        If SearchListHtmlCode = "Errr" Then Exit Sub
+        If SearchListHtmlCode = "Errr" Then Search_Thri -= 1 : Exit Sub
         SearchListHtmlCode = Cfun.Extract(SearchListHtmlCode, XmlFile.GetNodeXml("搜索规则", "搜索列表开始"), XmlFile.GetNodeXml("搜索规则", "搜索列表结束"), "False")
-        If SearchListHtmlCode = "Errr" Then Exit Sub
+        If SearchListHtmlCode = "Errr" Then Search_Thri -= 1 : Exit Sub
         Dim Arr() As String : Arr = Split(SearchListHtmlCode, XmlFile.GetNodeXml("搜索规则", "书籍分割"))
         For I As Integer = 0 To UBound(Arr)
             If Not Search_IsOff = IsStop Then Exit Sub
-            Dim TempBookName As String = Cfun.BadWordReplace(Cfun.Extract(Arr(I), XmlFile.GetNodeXml("搜索规则", "书名开始"), XmlFile.GetNodeXml("搜索规则", "书名结束"), "False"), "ActConfig\" & ActName & "\书籍名称过滤.xml")
+            Dim TempBookName As String = Cfun.BadWordReplace(Cfun.Extract(Arr(I), XmlFile.GetNodeXml("搜索规则", "书名开始"), XmlFile.GetNodeXml("搜索规则", "书名结束"), "False"), "ActConfig/" & ActName & "/书籍名称过滤.xml")
             If TempBookName = "Errr" Or TempBookName = "" Then Continue For
-            Dim TemppBookUrl As String = Cfun.BadWordReplace(Cfun.Extract(Trim(Arr(I)), XmlFile.GetNodeXml("搜索规则", "书页开始"), XmlFile.GetNodeXml("搜索规则", "书页结束"), "False"), "ActConfig\" & ActName & "\书籍地址过滤.xml")
+            Dim TemppBookUrl As String = Cfun.BadWordReplace(Cfun.Extract(Trim(Arr(I)), XmlFile.GetNodeXml("搜索规则", "书页开始"), XmlFile.GetNodeXml("搜索规则", "书页结束"), "False"), "ActConfig/" & ActName & "/书籍地址过滤.xml")
             ' Relative links get the site's base address prepended.
             If Not TemppBookUrl.ToLower.StartsWith("http://") And Not TemppBookUrl.ToLower.StartsWith("https://") Then TemppBookUrl = XmlFile.GetNodeXml("书页规则", "书页绝对地址") & TemppBookUrl
             If TemppBookUrl = "Errr" Or TemppBookUrl = "" Then Continue For
             Call SetStatus(TempBookName, ActName, TemppBookUrl)
         Next
-        ' The earlier exits return without this decrement.
+        ' A failed fetch or extract also takes one off; only a stopped search leaves without it.
         Search_Thri -= 1
     End Sub
     ''' <summary>
