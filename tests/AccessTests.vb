@@ -3,8 +3,7 @@ Public Class AccessTests
     ' A book in Book/<unique folder>/ made from a copy of the empty Mode/Book.mdb, open in Db.
     Private Function NewBook(ByVal Db As ClsAccess) As String
         Dim Folder As String = "T" & Guid.NewGuid().ToString("N")
-        Directory.CreateDirectory("Book/" & Folder)
-        File.Copy("Mode/Book.mdb", "Book/" & Folder & "/Book.mdb")
+        Gui.MakeBook(Folder, "")
         Db.Open("Book/" & Folder & "/Book.mdb")
         Return Folder
     End Function

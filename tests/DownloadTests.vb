@@ -11,15 +11,7 @@ Public Class DownloadTests
 
     ''' <summary>A book as 加入书架 puts it on the shelf.</summary>
     Private Shared Sub NewBook(ByVal Folder As String, ByVal Url As String, Optional ByVal Rule As String = SiteFixture.Rule)
-        Directory.CreateDirectory("Book/" & Folder)
-        Dim X As New Clsxml("Book/" & Folder & "/Config.xml")
-        X.AddAppNode("书籍信息", "书籍名称", "星河")
-        X.AddAppNode("书籍信息", "书籍地址", Url)
-        X.AddAppNode("书籍信息", "采集规则", Rule)
-        X.AddAppNode("书籍信息", "书籍作者", "")
-        X.AddAppNode("书籍信息", "书籍状态", "")
-        X.AddAppNode("书籍信息", "书籍封面", "../../Skin/Frontc.jpg")
-        File.Copy("Mode/Book.mdb", "Book/" & Folder & "/Book.mdb")
+        Gui.MakeBook(Folder, "星河", , , Url, Rule)
     End Sub
 
     ''' <summary>Shows Main, runs Start on it and pumps messages until the status bar tells the end.</summary>

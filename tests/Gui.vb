@@ -85,10 +85,12 @@ Public Module Gui
     End Function
 
     ''' <summary>A book folder as the search form adds it: Config.xml and an empty Book.mdb.</summary>
-    Public Sub MakeBook(ByVal Folder As String, ByVal Name As String, Optional ByVal Author As String = "", Optional ByVal State As String = "")
+    Public Sub MakeBook(ByVal Folder As String, ByVal Name As String, Optional ByVal Author As String = "", Optional ByVal State As String = "", Optional ByVal Url As String = "", Optional ByVal Rule As String = "")
         IO.Directory.CreateDirectory("Book/" & Folder)
         Dim X As New 懒人读书.Clsxml("Book/" & Folder & "/Config.xml")
         X.AddAppNode("书籍信息", "书籍名称", Name)
+        X.AddAppNode("书籍信息", "书籍地址", Url)
+        X.AddAppNode("书籍信息", "采集规则", Rule)
         X.AddAppNode("书籍信息", "书籍作者", Author)
         X.AddAppNode("书籍信息", "书籍状态", State)
         X.AddAppNode("书籍信息", "书籍封面", "../../Skin/Frontc.jpg")
