@@ -99,7 +99,6 @@ Partial Class Main
         '
         'ToolStrip1
         '
-        Me.ToolStrip1.BackColor = System.Drawing.Color.Transparent
         Me.ToolStrip1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.ToolStrip1.Dock = System.Windows.Forms.DockStyle.None
         Me.ToolStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
@@ -567,7 +566,6 @@ Partial Class Main
         '
         'ToolStrip2
         '
-        Me.ToolStrip2.BackColor = System.Drawing.Color.Transparent
         Me.ToolStrip2.CanOverflow = False
         Me.ToolStrip2.Dock = System.Windows.Forms.DockStyle.None
         Me.ToolStrip2.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
