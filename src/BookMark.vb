@@ -17,7 +17,8 @@ Public Class BookMark
         Dim xmldoc As New Xml.XmlDocument
         xmldoc.Load("Bookmark.xml")
         Dim xmlnode As Xml.XmlNodeList = xmldoc.SelectSingleNode("Root").ChildNodes
-        For Each n As Xml.XmlNode In xmlnode
+        ' The loops walk copies of the lists, so a removed entry does not end them.
+        For Each n As Xml.XmlNode In xmlnode.Cast(Of Xml.XmlNode).ToList()
             Dim BookID As String = n.Name
             ' A book is pruned only when both Config.xml and Book.mdb are missing. Either file
             ' alone keeps it.
@@ -25,7 +26,7 @@ Public Class BookMark
             Dim cxml As New Clsxml("Book/" + BookID + "/Config.xml")
             Dim BookName As String = Cfun.HtmlDecode(cxml.GetNodeXml("书籍信息", "书籍名称"))
             Dim ChildNode As Xml.XmlNodeList = n.ChildNodes
-            For Each an As Xml.XmlNode In ChildNode
+            For Each an As Xml.XmlNode In ChildNode.Cast(Of Xml.XmlNode).ToList()
                 ' Each child's text is a chapter ID that names an HTML file in the book folder.
                 Select Case Dir("Book/" + BookID + "/" + an.InnerText + ".html", FileAttribute.Normal)
                     Case ""

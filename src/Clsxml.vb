@@ -7,13 +7,14 @@ Public Class Clsxml
     Private mXmlDoc As New XmlDocument
     Private XmlFile As String
     Public Sub New(ByVal File As String)
-        ' A missing or unreadable file is ignored and leaves the document empty, so the first
-        ' AddAppNode creates Root.
+        ' A missing file is ignored and leaves the document empty, so the first AddAppNode creates
+        ' Root. A file that is there but cannot be read is never saved over: saves then fail.
         On Error Resume Next
         XmlFile = File
         ' With no resolver, loading never fetches external DTDs or entities.
         mXmlDoc.XmlResolver = Nothing
         mXmlDoc.Load(XmlFile)
+        If Err.Number <> 0 And IO.File.Exists(File) Then XmlFile = Nothing
 
     End Sub
 
@@ -29,7 +30,7 @@ Public Class Clsxml
 
             For j = 1 To UBound(api)
                 Dim Nss() As String
-                Nss = Split(api(j), ":")
+                Nss = Split(api(j), ":", 2)
                 ' A part without ":" throws here and returns False, leaving earlier edits unsaved
                 ' in memory.
                 MyChildNode.SetAttribute(Nss(0), Nss(1))

@@ -38,14 +38,12 @@ Public Class FilterList
 
         nodes = xmlDoc.SelectSingleNode("Root").ChildNodes
 
-        ' These are reset only once, so a rule that lacks one of these child elements shows the
-        ' previous rule's value in that column.
-        listJLGZ = ""
-        listBS1 = ""
-        listBS2 = ""
-
         '生成列表
         For Each node In nodes
+            ' A rule that lacks one of these child elements shows an empty value in that column.
+            listJLGZ = ""
+            listBS1 = ""
+            listBS2 = ""
             ' The element name is the row ID, which edit and delete use to find the rule.
             listID = node.Name
             chlidenodes = node.ChildNodes

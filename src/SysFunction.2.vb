@@ -58,9 +58,11 @@ Module SysFunction
         ' StartupPath.
         Dim Cxml As New Clsxml("Bookmark.xml")
         ' The "M" prefix keeps the element name valid when the ID starts with a digit.
-        Cxml.AddAppNode(Show_BookPath, "M" & Show_BookID, Show_BookID)
-        ' Shown even when AddAppNode returns False.
-        MsgBox("书签添加成功")
+        If Cxml.AddAppNode(Show_BookPath, "M" & Show_BookID, Show_BookID) Then
+            MsgBox("书签添加成功")
+        Else
+            MsgBox("书签添加失败")
+        End If
     End Sub
 
 End Module

@@ -114,9 +114,9 @@ Public Class ClsSearch
             Dim TempBookName As String = Cfun.BadWordReplace(Cfun.Extract(Arr(I), XmlFile.GetNodeXml("搜索规则", "书名开始"), XmlFile.GetNodeXml("搜索规则", "书名结束"), "False"), "ActConfig/" & ActName & "/书籍名称过滤.xml")
             If TempBookName = "Errr" Or TempBookName = "" Then Continue For
             Dim TemppBookUrl As String = Cfun.BadWordReplace(Cfun.Extract(Trim(Arr(I)), XmlFile.GetNodeXml("搜索规则", "书页开始"), XmlFile.GetNodeXml("搜索规则", "书页结束"), "False"), "ActConfig/" & ActName & "/书籍地址过滤.xml")
+            If TemppBookUrl = "Errr" Or TemppBookUrl = "" Then Continue For
             ' Relative links get the site's base address prepended.
             If Not TemppBookUrl.ToLower.StartsWith("http://") And Not TemppBookUrl.ToLower.StartsWith("https://") Then TemppBookUrl = XmlFile.GetNodeXml("书页规则", "书页绝对地址") & TemppBookUrl
-            If TemppBookUrl = "Errr" Or TemppBookUrl = "" Then Continue For
             Call SetStatus(TempBookName, ActName, TemppBookUrl)
         Next
         ' A failed fetch or extract also takes one off; only a stopped search leaves without it.

@@ -28,16 +28,24 @@ Public Class ReadingTests
                     Dim P As Page = Nothing
                     Try
                         MakeReadBook("ReadA", "阅读书")
+                        Dim Db As New 懒人读书.ClsAccess
+                        Db.Open("Book/ReadA/Book.mdb")
+                        Db.Written("Insert Into BookVol(Title,Sort) Values('空卷',3)")
+                        Db.Close()
                         Dim M As 懒人读书.Main = Gui.StartMain(P)
                         M.ShowBookPage("ReadA")
                         Assert.Equal(Path("ReadA", "Bookinfo"), P.Url)
                         Assert.Equal("目前正在浏览：书籍-阅读书", M.目前正在浏览.Text)
-                        Assert.Equal(5, M.BookList.Rows.Count)
+                        Assert.Equal(6, M.BookList.Rows.Count)
                         Assert.True(M.BookList.Rows(1).DefaultCellStyle.Font.Bold)
 
-                        ' A click on 第二章 opens its page, which then reports itself as the page does.
+                        ' A click on the empty last volume selects nothing; one on 第二章 opens its
+                        ' page, which then reports itself as the page does.
+                        Dim Click As Reflection.MethodInfo = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                        M.BookList.CurrentCell = M.BookList.Rows(5).Cells(1)
+                        Click.Invoke(M.BookList, {EventArgs.Empty})
                         M.BookList.CurrentCell = M.BookList.Rows(2).Cells(1)
-                        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(M.BookList, {EventArgs.Empty})
+                        Click.Invoke(M.BookList, {EventArgs.Empty})
                         Assert.Equal(Path("ReadA", "2"), P.Url)
                         M.SetBookPage("1", "2", "3")
                         Assert.Equal("Old", M.BookList.Rows(2).Cells("状态").Value)
@@ -72,14 +80,18 @@ Public Class ReadingTests
                         Gui.AnswerMsgBox()
                         M.导航_书签.PerformClick()
                         Assert.Equal("目前没有书签", Gui.Messages.Last())
+                        ' A bookmark of a book that is gone and one of a chapter whose page is gone
+                        ' are dropped, and those after them are still listed.
+                        Call New 懒人读书.Clsxml("Bookmark.xml").AddAppNode("MarkGone", "M1", "1")
                         M.ShowBookPage("MarkA")
-                        For Each ID As String In {"1", "3"}
+                        For Each ID As String In {"2", "1", "3"}
                             M.SetBookPage("Bookinfo", ID, "Bookinfo")
                             Gui.AnswerMsgBox()
                             M.ToolStripButton1.PerformClick()
                             Assert.Equal("书签添加成功", Gui.Messages.Last())
                         Next
                         M.LoadBookShelf()
+                        File.Delete("Book/MarkA/2.html")
                         Dim Rows As New List(Of String)
                         Gui.OnModal(Of 懒人读书.BookMark)(Sub(F)
                                                               For Each R As DataGridViewRow In F.DataGridView1.Rows
@@ -90,6 +102,8 @@ Public Class ReadingTests
                                                           End Sub)
                         M.导航_书签.PerformClick()
                         Assert.Equal({"书签书/第一章", "书签书/第三章"}, Rows)
+                        Assert.DoesNotContain("MarkGone", File.ReadAllText("Bookmark.xml"))
+                        Assert.DoesNotContain("M2", File.ReadAllText("Bookmark.xml"))
                         Assert.Equal(Path("MarkA", "3"), P.Url)
                         Assert.Equal("目前正在浏览：书籍-书签书", M.目前正在浏览.Text)
                         Gui.OnModal(Of 懒人读书.BookMark)(Sub(F)
@@ -103,6 +117,13 @@ Public Class ReadingTests
                                                           End Sub)
                         M.导航_书签.PerformClick()
                         Assert.Equal({"第三章"}, Rows)
+
+                        ' A bookmark file that cannot be read is not written over.
+                        File.WriteAllText("Bookmark.xml", "<Root><MarkA>")
+                        M.SetBookPage("Bookinfo", "3", "Bookinfo")
+                        Gui.AnswerMsgBox()
+                        M.ToolStripButton1.PerformClick()
+                        Assert.Equal("<Root><MarkA>", File.ReadAllText("Bookmark.xml"))
                         M.Close()
                     Finally
                         Directory.Delete("Book/MarkA", True)
