@@ -37,7 +37,7 @@ Public Class ClsDownBook
 
                     End If
                 End SyncLock
-                DownBookOne()
+                DownBookOne(IsStop)
                 Start(IsStop)
 
             End If
@@ -49,7 +49,7 @@ Public Class ClsDownBook
     End Sub
 
     '开始下载一本书
-    Private Sub DownBookOne()
+    Private Sub DownBookOne(ByVal IsStop As String)
         Try
             If Dir("Book/" & Path & "/Config.xml") = "" Then
                 Exit Sub
@@ -73,12 +73,14 @@ Public Class ClsDownBook
             DownDs.Open("Book/" & Path & "/Book.mdb")
             Isok = DownBookVol(BookName, BookListUrl, ActName, XmlAct)
             If Isok = False Then
+                DownDs.Close()
                 Exit Sub
             End If
 
             '生成书籍目录页
             Isok = HtmlBookPage(Path)
             If Isok = False Then
+                DownDs.Close()
                 Exit Sub
             End If
             RaiseEvent ReturnMsg("UpBookShelf")
@@ -99,7 +101,7 @@ Public Class ClsDownBook
             If BookList.HasRows Then
                 i = 0
                 Do While BookList.Read()
-                    If SysFunction.Down_IsOff = "Stop" Then
+                    If SysFunction.Down_IsOff <> IsStop Then
                         Exit Do
                     End If
                     i = i + 1
@@ -155,7 +157,7 @@ Public Class ClsDownBook
                 End If
                 Dim Imgexp As String = SysFunction.Cfun.ExtractionFileFormat(BookInfo(5))
                 Dim IsDownOk As Boolean
-                If InStr("jpg|bmp|gif", Imgexp.ToLower) Then
+                If InStr("|jpg|bmp|gif|", "|" & Imgexp.ToLower & "|") Then
                     IsDownOk = SysFunction.Cfil.DownWebFile(BookInfo(5), "Book/" & Path & "/Frontc." & Imgexp)
                     If IsDownOk = True Then
                         BookInfo(5) = "Frontc." & Imgexp
@@ -242,7 +244,7 @@ Public Class ClsDownBook
                 Dim i As Integer
                 For i = 1 To UBound(TempVol)
                     VolName = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempVol(i), XmlAct.GetNodeXml("目录规则", "卷名开始"), XmlAct.GetNodeXml("目录规则", "卷名结束"), XmlAct.GetNodeXml("目录规则", "包含分卷标签")), "ActConfig/" & ActName & "/分卷名称过滤.xml"))
-                    If InStr(VolName, BookName) Then
+                    If BookName <> "" And InStr(VolName, BookName) Then
                         VolName = VolName.Replace(BookName, "")
                     End If
                     VolName = Trim(SysFunction.Cfun.ReplaceSame(VolName, " "))
@@ -278,6 +280,7 @@ Public Class ClsDownBook
             RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "→√")
             Return True
         Catch ex As Exception
+            RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "书籍目录更新出错：" & ex.Message)
             Return False
         End Try
 
@@ -300,7 +303,7 @@ Public Class ClsDownBook
             If InStr(ListName, VolName) Then
                 ListName = ListName.Replace(VolName, "")
             End If
-            If InStr(ListName, BookName) Then
+            If BookName <> "" And InStr(ListName, BookName) Then
                 ListName = ListName.Replace(BookName, "")
             End If
             ListName = Trim(SysFunction.Cfun.ReplaceSame(ListName, " "))
@@ -313,7 +316,9 @@ Public Class ClsDownBook
             End If
 
             TempUrl = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempList(i), XmlAct.GetNodeXml("目录规则", "章节地址开始"), XmlAct.GetNodeXml("目录规则", "章节地址结束"), XmlAct.GetNodeXml("目录规则", "包含章链标签")), "ActConfig/" & ActName & "/章节地址过滤.xml"))
-
+            If TempUrl = "Errr" Or TempUrl = "" Then
+                Continue For
+            End If
             If InStr(TempUrl, "/") Then
                 '提取绝对地址
                 If TempUrl.ToLower.StartsWith("http://") = False And TempUrl.ToLower.StartsWith("https://") = False Then
@@ -323,9 +328,6 @@ Public Class ClsDownBook
 
 
                 TempUrl = Left(BookListUrl, InStrRev(BookListUrl, "/") - 1) & "/" & TempUrl
-            End If
-            If TempUrl = "Errr" Or TempUrl = "" Then
-                Continue For
             End If
             ListUrl = TempUrl
             ListSQL = DownDs.Read("Select * From BookList Where Title='" & ListName.Replace("'", "''") & "'")
@@ -340,6 +342,7 @@ Public Class ClsDownBook
             Else
                 DownDs.Written("Insert Into BookList(Title,VolID,Sort,Url,IsImg,IsDown,IsVIP,IsNew) Values('" & ListName.Replace("'", "''") & "','" & VolName.Replace("'", "''") & "'," & SSort & ",'" & ListUrl.Replace("'", "''") & "','99','99','99','11')")
             End If
+            ListSQL.Close()
             SSort = SSort + 1
         Next
     End Sub
@@ -519,7 +522,7 @@ Public Class ClsDownBook
                     SaveImg = Left(BodyUrl, InStrRev(BodyUrl, "/") - 1) & "/" & SaveImg
                 End If
                 Dim Imgexp As String = SysFunction.Cfun.ExtractionFileFormat(SaveImg)
-                If InStr("jpg|bmp|gif", Imgexp.ToLower) Then
+                If InStr("|jpg|bmp|gif|", "|" & Imgexp.ToLower & "|") Then
                     If SysFunction.Cfil.DownWebFile(SaveImg, "Book/" & Path & "/" & FormatNames & "." & Imgexp) = True Then
                         TempCode = TempCode.Replace("'" & matchString & "'", """" & FormatNames & "." & Imgexp & """")
                         TempCode = TempCode.Replace(matchString, FormatNames & "." & Imgexp)

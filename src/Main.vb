@@ -107,6 +107,8 @@ Public Class Main
     Private Sub DownStart(ByVal IsStop As String)
         Try
             Dim i As Integer
+            ' A run started after a stop begins once the stopped one has ended.
+            If DownThr(0) IsNot Nothing Then DownThr(0).Join()
             i = 0
             Do While Down_IsOff = IsStop.ToString
                 DownThr(i) = New System.Threading.Thread(AddressOf MyDown.Start)
@@ -121,11 +123,15 @@ Public Class Main
             For i = 0 To 0
                 DownThr(i).Join()
             Next
-            Down_IsOff = "Stop"
-            Cfil.DelFile(Application.StartupPath & "/Temp/TempDownBook.xml")
-            导航_更新.Visible = True
-            导航_停止.Visible = False
-            Me.BeginInvoke(New EventHandler(AddressOf SetStatus), New Object() {"-|-|书籍下载结束", EventArgs.Empty})
+            ' On the window's thread, and only while no later run has taken over.
+            Me.BeginInvoke(New MethodInvoker(Sub()
+                                                 If Down_IsOff <> IsStop And Down_IsOff <> "Stop" Then Exit Sub
+                                                 Down_IsOff = "Stop"
+                                                 Cfil.DelFile(Application.StartupPath & "/Temp/TempDownBook.xml")
+                                                 导航_更新.Visible = True
+                                                 导航_停止.Visible = False
+                                                 SetStatus("-|-|书籍下载结束", EventArgs.Empty)
+                                             End Sub))
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -135,7 +141,7 @@ Public Class Main
         Dim TempStatus As String
         TempStatus = nReturn.ToString
         If TempStatus = "UpBookShelf" Then
-            LoadBookShelf()
+            Me.BeginInvoke(New MethodInvoker(AddressOf LoadBookShelf))
         Else
             Me.BeginInvoke(New EventHandler(AddressOf SetStatus), New Object() {nReturn, EventArgs.Empty})
         End If
@@ -224,8 +230,8 @@ Public Class Main
                     BookList.Rows(i).DefaultCellStyle.Font = New System.Drawing.Font("Tahoma", 8.0!, FontStyle.Regular)
                     BookList.Rows(i).Selected = True
                     Dim num As Integer = i - 15
-                    If num < 1 Then
-                        num = 1
+                    If num < 0 Then
+                        num = 0
                     End If
                     BookList.FirstDisplayedScrollingRowIndex = num
                 End If
@@ -286,7 +292,7 @@ Public Class Main
 
         If BookList.CurrentRow.Cells("状态").Value = "Vol" Then
             BookList.Rows(BookList.CurrentCell.RowIndex).Selected = False
-            BookList.Rows(BookList.CurrentCell.RowIndex + 1).Selected = True
+            If BookList.CurrentCell.RowIndex + 1 < BookList.Rows.Count Then BookList.Rows(BookList.CurrentCell.RowIndex + 1).Selected = True
         Else
             Dim TempID As String
             Dim TempPath As String

@@ -4,6 +4,7 @@ Imports 懒人读书.SysFunction
 Public Class DownloadTests
     Implements IClassFixture(Of SiteFixture)
     Private ReadOnly Web As SiteFixture
+    Private P As Page
 
     Public Sub New(ByVal Web As SiteFixture)
         Me.Web = Web
@@ -14,15 +15,18 @@ Public Class DownloadTests
         Gui.MakeBook(Folder, "星河", , , Url, Rule)
     End Sub
 
-    ''' <summary>Shows Main, runs Start on it and pumps messages until the status bar tells the end.</summary>
-    Private Shared Function Update(ByVal Start As Action(Of 懒人读书.Main)) As 懒人读书.Main
-        Dim M As 懒人读书.Main = 懒人读书.My.MyProject.Forms.Main
-        M.Show()
+    ''' <summary>
+    ''' Shows Main, runs Start on it and pumps messages until the status bar tells the end; the shelf
+    ''' is drawn on the window's own thread.
+    ''' </summary>
+    Private Function Update(ByVal Start As Action(Of 懒人读书.Main)) As 懒人读书.Main
+        Dim M As 懒人读书.Main = Gui.StartMain(P)
         M.ToolStripStatusLabel3.Text = ""
         Start(M)
         Assert.True(Gui.WaitFor(Function() M.ToolStripStatusLabel3.Text = "书籍下载结束", 90), M.RichTextBox1.Text)
         Assert.True(M.导航_更新.Visible)
         Assert.False(M.导航_停止.Visible)
+        Assert.Same(Threading.Thread.CurrentThread, P.HtmlThread)
         Return M
     End Function
 
@@ -43,6 +47,7 @@ Public Class DownloadTests
                     Try
                         Dim M As 懒人读书.Main = Update(Sub(F) F.导航_更新.PerformClick())
                         Assert.Contains("书籍作者：林远", M.RichTextBox1.Text)
+                        Assert.Contains("星河归途", P.Html)
                         Assert.Contains("更新章节：第四章 会员", M.RichTextBox1.Text)
                         Assert.Equal("星河归途|林远|连载中|Frontc.jpg", Info("下载甲"))
                         Assert.Equal("星河旧梦|苏晚|已完结|Frontc.jpg", Info("下载乙"))
@@ -74,7 +79,8 @@ Public Class DownloadTests
     <Fact>
     Public Sub UpdateOne()
         Gui.Run(Sub()
-                    NewBook("下载丙", Web.Url("book/2/index.html"))
+                    ' An empty name, as a failed name fetch leaves it, still lets the catalog in.
+                    Gui.MakeBook("下载丙", "", , , Web.Url("book/2/index.html"), SiteFixture.Rule)
                     NewBook("下载丁", Web.Url("book/1/index.html"))
                     Try
                         Update(Sub(F) F.UpBookOne("下载丙"))
@@ -102,6 +108,14 @@ Public Class DownloadTests
                                    F.导航_停止.PerformClick()
                                End Sub)
                         Assert.Contains("没有下载", Gb("下载戊", "4.txt"))
+                        ' An update started before the stopped one has ended runs to its end.
+                        Update(Sub(F)
+                                   F.UpBookOne("下载戊")
+                                   Assert.True(Gui.WaitFor(Function() F.RichTextBox1.Text.Contains("更新章节")))
+                                   F.导航_停止.PerformClick()
+                                   F.UpBookOne("下载戊")
+                               End Sub)
+                        Assert.Contains("此章为VIP章节", Gb("下载戊", "4.txt"))
                     Finally
                         If Old Is Nothing Then File.Delete("Config.ini") Else File.WriteAllBytes("Config.ini", Old)
                         Directory.Delete("Book/下载戊", True)

@@ -9,6 +9,8 @@ Public Class Page
     Inherits RealProxy
     Implements System.Runtime.Remoting.IRemotingTypeInfo
     Public Html As String = ""
+    ''' <summary>The thread that set Html last.</summary>
+    Public HtmlThread As Threading.Thread
     Public Urls As New List(Of String)
 
     Public Sub New(ByVal Browser As WebBrowser)
@@ -28,7 +30,7 @@ Public Class Page
         Dim Method As Reflection.MethodInfo = DirectCast(Call1.MethodBase, Reflection.MethodInfo)
         Dim Result As Object = Nothing
         Select Case Method.Name
-            Case "set_OuterHTML" : Html = CStr(Call1.Args(0))
+            Case "set_OuterHTML" : Html = CStr(Call1.Args(0)) : HtmlThread = Threading.Thread.CurrentThread
             Case "get_OuterHTML" : Result = Html
             Case "Go" : Urls.Add(CStr(Call1.Args(0)))
             Case "get_Url" : Result = Url
