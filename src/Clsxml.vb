@@ -19,6 +19,7 @@ Public Class Clsxml
     End Sub
 
     Public Function AddAppNode(ByVal ChildNode As String, ByVal App As String, ByVal AppStr As String) As Boolean
+        Dim Before As XmlDocument = mXmlDoc.CloneNode(True)
         Try
             Dim XmlRoot As Object = GetNode(mXmlDoc, "Root")
             Dim api As String()
@@ -31,8 +32,8 @@ Public Class Clsxml
             For j = 1 To UBound(api)
                 Dim Nss() As String
                 Nss = Split(api(j), ":", 2)
-                ' A part without ":" throws here and returns False, leaving earlier edits unsaved
-                ' in memory.
+                ' A part without ":" throws here and returns False; the document goes back to
+                ' what it was before the call, so no later save stores the half-built node.
                 MyChildNode.SetAttribute(Nss(0), Nss(1))
             Next j
             Dim AppChildNode As Object
@@ -42,6 +43,7 @@ Public Class Clsxml
             mXmlDoc.Save(XmlFile)
             Return True
         Catch ex As Exception
+            mXmlDoc = Before
             Return False
         End Try
     End Function

@@ -8,7 +8,7 @@ Public Class Main
     End Sub
 
     Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        On Error Resume Next
+        On Error GoTo LoadError
         Dim MyIcon As New System.Drawing.Icon("ReadBook.ico")
         Me.Icon = MyIcon
         Control.CheckForIllegalCrossThreadCalls = False
@@ -43,6 +43,11 @@ Public Class Main
         Timer1.Interval = 300000
         Timer1.Start()
         OnLine.Navigate("http://www.bookreader.example/counts/cmscount.asp?soft=懒人读书")
+        Exit Sub
+LoadError:
+        ' A step that fails is shown, and the rest of the window still loads.
+        MsgBox(Err.Description)
+        Resume Next
     End Sub
     '--------------左边菜单-----------------
     Private Sub 导航_采集_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 导航_采集.Click
@@ -285,6 +290,8 @@ Public Class Main
     Function DelBook(ByVal BookPath As String) As Boolean
         On Error Resume Next
         Cfil.DelFolder("Book/" & BookPath)
+        DelBook = Err.Number = 0
+        If Not DelBook Then MsgBox("删除书籍失败：" & Err.Description)
         LoadBookShelf()
     End Function
     Private Sub BookList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BookList.Click

@@ -4,6 +4,7 @@ Public Class ClsOutBook
     Public Event ReturnMsg(ByVal nReturn As String)
 
     Sub Start(ByVal OutList As String)
+        Dim MyAccess As ClsAccess = Nothing
         Try
             RaiseEvent ReturnMsg("开始制作电子书")
             Dim TempArray() As String : TempArray = Split(OutList, "|")
@@ -18,7 +19,7 @@ Public Class ClsOutBook
                 ' deleted first.
                 If Not Dir(TempPath) = "" Then Call Cfil.DelFile(TempPath)
                 My.Computer.FileSystem.WriteAllText(TempPath, TempBookName & vbCrLf, True)
-                Dim MyAccess As ClsAccess = New ClsAccess : Call MyAccess.Open("Book/" & TempArray(I) & "/Book.mdb")
+                MyAccess = New ClsAccess : Call MyAccess.Open("Book/" & TempArray(I) & "/Book.mdb")
                 ' This counts every chapter, including any whose VolID matches no volume title and
                 ' so never reaches the progress count. If there are no chapters, the loop below
                 ' never runs and nothing is divided by zero.
@@ -48,9 +49,14 @@ Public Class ClsOutBook
                 RaiseEvent ReturnMsg("电子书：" & TempBookName & " 制作完成")
             Next
             RaiseEvent ReturnMsg("所有电子书制作完成")
-            ' This is set only after every book finishes. An exception skips it.
+            ' This is set once every book finishes, or on an exception below.
             Out_IsOff = "Stop"
-        Catch ex As Exception : MsgBox(ex.ToString) : End Try
+        Catch ex As Exception
+            ' A failed book lets its database go, and the next e-book may still be made.
+            If MyAccess IsNot Nothing Then MyAccess.Close()
+            Out_IsOff = "Stop"
+            MsgBox(ex.ToString)
+        End Try
     End Sub
 
     Private Shared Function ToFileName(ByVal Name As String) As String
