@@ -16,7 +16,7 @@ Public Class ClsAccess
         Cmd.ExecuteNonQuery()
     End Sub
     '记录条数
-    Public Function Cont(ByVal Sql As String) As Integer
+    Public Function Count(ByVal Sql As String) As Integer
         Dim Rs As OleDb.OleDbDataReader = Read(Sql)
         Dim i As Integer = 0
         Do While Rs.Read()

@@ -95,7 +95,7 @@ Public Class ClsDownBook
             Dim ReadSql As String
             Dim BookList As OleDbDataReader
             ReadSql = "Select * From Booklist Where IsDown=99 Order By Sort Asc"
-            Dim sum As Integer = DownDs.Cont("Select * From Booklist Where IsDown=99 Order by Sort Asc")
+            Dim sum As Integer = DownDs.Count("Select * From Booklist Where IsDown=99 Order by Sort Asc")
             Dim i As Integer
             BookList = DownDs.Read(ReadSql)
             If BookList.HasRows Then
@@ -482,12 +482,12 @@ Public Class ClsDownBook
             Do While m.Success
                 Dim XmlActT As New Clsxml("ActConfig/" & ActName & "/采集规则.xml")
                 Dim ImgUrl As String = m.Groups(2).Value
-                Dim TxnName As String = SysFunction.Cfun.FormatName
-                If SysFunction.Cfil.DownWebFile(ImgUrl, "Temp/TempTXT/" & TxnName & ".txt") = True Then
-                    Dim TempVol As String = SysFunction.Cfil.ReadTxt("Temp/TempTXT/" & TxnName & ".txt", XmlActT.GetNodeXml("正文规则", "TXT文件编码"))
+                Dim TxtName As String = SysFunction.Cfun.FormatName
+                If SysFunction.Cfil.DownWebFile(ImgUrl, "Temp/TempTXT/" & TxtName & ".txt") = True Then
+                    Dim TempVol As String = SysFunction.Cfil.ReadTxt("Temp/TempTXT/" & TxtName & ".txt", XmlActT.GetNodeXml("正文规则", "TXT文件编码"))
                     TempVol = SysFunction.Cfun.ReplaceStr(TempVol, "document.write('", "")
                     TempVol = SysFunction.Cfun.ReplaceStr(TempVol, "');", "")
-                    SysFunction.Cfil.DelFile("Temp/TempTXT/" & TxnName & ".txt")
+                    SysFunction.Cfil.DelFile("Temp/TempTXT/" & TxtName & ".txt")
                     TempCode = TempCode.Replace(ImgUrl, TempVol)
                     TempCode = SysFunction.Cfun.ReplaceStr(TempCode, XmlActT.GetNodeXml("正文规则", "TXT调用开始"), "")
                     TempCode = SysFunction.Cfun.ReplaceStr(TempCode, XmlActT.GetNodeXml("正文规则", "TXT调用结束"), "")

@@ -85,10 +85,10 @@ Public Class ClsFunction
                 Dim Way As String = ""
                 Dim Str1 As String = ""
                 Dim Str2 As String = ""
-                For Each chlidenode As XmlNode In node.ChildNodes
-                    If chlidenode.Name = "过滤方式" Then Way = chlidenode.InnerText
-                    If chlidenode.Name = "字符标识1" Then Str1 = chlidenode.InnerText
-                    If chlidenode.Name = "字符标识2" Then Str2 = chlidenode.InnerText
+                For Each childnode As XmlNode In node.ChildNodes
+                    If childnode.Name = "过滤方式" Then Way = childnode.InnerText
+                    If childnode.Name = "字符标识1" Then Str1 = childnode.InnerText
+                    If childnode.Name = "字符标识2" Then Str2 = childnode.InnerText
                 Next
                 If Str1 = "" Then Continue For
                 If Way = "替换" Then

@@ -32,8 +32,8 @@ Public Class FilterList
         Dim listBS1 As String
         Dim listBS2 As String
 
-        Dim chlidenodes As XmlNodeList
-        Dim chlidenode As XmlNode
+        Dim childnodes As XmlNodeList
+        Dim childnode As XmlNode
         xmlDoc.Load("ActConfig/" & EName & "/" & Etemp & ".xml")
 
         nodes = xmlDoc.SelectSingleNode("Root").ChildNodes
@@ -46,16 +46,16 @@ Public Class FilterList
             listBS2 = ""
             ' The element name is the row ID, which edit and delete use to find the rule.
             listID = node.Name
-            chlidenodes = node.ChildNodes
-            For Each chlidenode In chlidenodes
-                If chlidenode.Name = "字符标识1" Then
-                    listBS1 = chlidenode.InnerText
+            childnodes = node.ChildNodes
+            For Each childnode In childnodes
+                If childnode.Name = "字符标识1" Then
+                    listBS1 = childnode.InnerText
                 End If
-                If chlidenode.Name = "字符标识2" Then
-                    listBS2 = chlidenode.InnerText
+                If childnode.Name = "字符标识2" Then
+                    listBS2 = childnode.InnerText
                 End If
-                If chlidenode.Name = "过滤方式" Then
-                    listJLGZ = chlidenode.InnerText
+                If childnode.Name = "过滤方式" Then
+                    listJLGZ = childnode.InnerText
                 End If
             Next
             Me.DataGridView1.Rows.Add(listID, listJLGZ, listBS1, listBS2)

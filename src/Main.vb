@@ -82,9 +82,9 @@ LoadError:
     End Sub
     '--------------更新-----------------
     Public Sub UpBookAll()
-        Dim ListInof As New IO.DirectoryInfo("Book")
+        Dim ListInfo As New IO.DirectoryInfo("Book")
         Dim TempXml As New Clsxml("Temp/TempDownBook.xml")
-        For Each BookFolder As IO.DirectoryInfo In ListInof.GetDirectories()
+        For Each BookFolder As IO.DirectoryInfo In ListInfo.GetDirectories()
             TempXml.AddAppNode("down", BookFolder.Name, "down")
         Next
         DownBook()
@@ -190,9 +190,9 @@ LoadError:
         Dim sTemp As String
         Dim mCode As String = Cfil.ReadTxt("Mode/BookShelf.html", "GB2312")
         Dim bCode As String = Cfil.ReadTxt("Mode/BookShelfBook.html", "GB2312")
-        Dim ListInof As New IO.DirectoryInfo("Book")
+        Dim ListInfo As New IO.DirectoryInfo("Book")
         sTemp = ""
-        For Each BookFolder As IO.DirectoryInfo In ListInof.GetDirectories()
+        For Each BookFolder As IO.DirectoryInfo In ListInfo.GetDirectories()
             Dim TempXml As New Clsxml("Book/" & BookFolder.Name & "/Config.xml")
             sTemp += Cfun.ReplaceStr(bCode, "[$书籍名称$]", TempXml.GetNodeXml("书籍信息", "书籍名称"))
             sTemp = Cfun.ReplaceStr(sTemp, "[$封面$]", TempXml.GetNodeXml("书籍信息", "书籍封面"))

@@ -91,7 +91,7 @@ Public Class ClsOutBook
                 ' This counts every chapter, including any whose VolID matches no volume title and
                 ' so never reaches the progress count. If there are no chapters, the loop below
                 ' never runs and nothing is divided by zero.
-                Dim TempCount As Integer = MyAccess.Cont("Select * From BookList Order by Sort Asc")
+                Dim TempCount As Integer = MyAccess.Count("Select * From BookList Order by Sort Asc")
                 Dim TempIndex As Integer = 0
                 Dim MyBookVol As OleDb.OleDbDataReader : MyBookVol = MyAccess.Read("Select * From BookVol Order by Sort Asc")
                 If MyBookVol.HasRows Then
@@ -187,11 +187,11 @@ Public Class ClsSearch
             If Not Search_IsOff = IsStop Then Exit Sub
             Dim TempBookName As String = Cfun.BadWordReplace(Cfun.Extract(Arr(I), XmlFile.GetNodeXml("搜索规则", "书名开始"), XmlFile.GetNodeXml("搜索规则", "书名结束"), "False"), "ActConfig/" & ActName & "/书籍名称过滤.xml")
             If TempBookName = "Errr" Or TempBookName = "" Then Continue For
-            Dim TemppBookUrl As String = Cfun.BadWordReplace(Cfun.Extract(Trim(Arr(I)), XmlFile.GetNodeXml("搜索规则", "书页开始"), XmlFile.GetNodeXml("搜索规则", "书页结束"), "False"), "ActConfig/" & ActName & "/书籍地址过滤.xml")
-            If TemppBookUrl = "Errr" Or TemppBookUrl = "" Then Continue For
+            Dim TempBookUrl As String = Cfun.BadWordReplace(Cfun.Extract(Trim(Arr(I)), XmlFile.GetNodeXml("搜索规则", "书页开始"), XmlFile.GetNodeXml("搜索规则", "书页结束"), "False"), "ActConfig/" & ActName & "/书籍地址过滤.xml")
+            If TempBookUrl = "Errr" Or TempBookUrl = "" Then Continue For
             ' Relative links get the site's base address prepended.
-            If Not TemppBookUrl.ToLower.StartsWith("http://") And Not TemppBookUrl.ToLower.StartsWith("https://") Then TemppBookUrl = XmlFile.GetNodeXml("书页规则", "书页绝对地址") & TemppBookUrl
-            Call SetStatus(TempBookName, ActName, TemppBookUrl)
+            If Not TempBookUrl.ToLower.StartsWith("http://") And Not TempBookUrl.ToLower.StartsWith("https://") Then TempBookUrl = XmlFile.GetNodeXml("书页规则", "书页绝对地址") & TempBookUrl
+            Call SetStatus(TempBookName, ActName, TempBookUrl)
         Next
         ' A failed fetch or extract also takes one off; only a stopped search leaves without it.
         Search_Thri -= 1

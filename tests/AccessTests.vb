@@ -63,7 +63,7 @@ Public Class AccessTests
                         M.SetBookPage("1", "2", "Bookinfo")
                         Assert.Equal("正文|Vol||False;第一章|New|1|True;第二章|Old|2|False", Shown(M))
                         Assert.True(M.BookList.Rows(2).Selected)
-                        Assert.Equal(1, Db.Cont("Select * From BookList Where IsNew=99"))
+                        Assert.Equal(1, Db.Count("Select * From BookList Where IsNew=99"))
                         Assert.True(Db.Isrepeated("Select * From BookList Where ID=2 And IsNew=99"))
                         M.LoadBookList(Folder)
                         Assert.Equal("正文|Vol||False;第一章|New|1|True;第二章|Old|2|False", Shown(M))
@@ -76,16 +76,16 @@ Public Class AccessTests
     End Sub
 
     <Fact>
-    Public Sub ContAndIsrepeatedOnEmptyAndFilledTables()
+    Public Sub CountAndIsrepeatedOnEmptyAndFilledTables()
         Dim Db As New ClsAccess
         Dim Folder As String = NewBook(Db)
         Try
-            Assert.Equal(0, Db.Cont("Select * From BookList Order by Sort Asc"))
+            Assert.Equal(0, Db.Count("Select * From BookList Order by Sort Asc"))
             Assert.False(Db.Isrepeated("Select * From BookVol Where Title='正文'"))
             Db.Written("Insert Into BookVol(Title,Sort) Values('正文',1)")
             AddChapter(Db, "第一章", "正文", 1, "11")
             AddChapter(Db, "第二章", "正文", 2, "11")
-            Assert.Equal(2, Db.Cont("Select * From BookList Order by Sort Asc"))
+            Assert.Equal(2, Db.Count("Select * From BookList Order by Sort Asc"))
             Assert.True(Db.Isrepeated("Select * From BookVol Where Title='正文'"))
             ' As ClsDownBook does: it writes with its reader open over the download, and meanwhile
             ' the reading window (another connection) marks a chapter read.
@@ -95,7 +95,7 @@ Public Class AccessTests
             Dim Other As New ClsAccess
             Other.Open("Book/" & Folder & "/Book.mdb")
             Other.Written("Update BookList Set IsNew='99' where ID=2")
-            Assert.Equal(1, Other.Cont("Select * From Booklist Where IsDown=99 Order by Sort Asc"))
+            Assert.Equal(1, Other.Count("Select * From Booklist Where IsDown=99 Order by Sort Asc"))
             Other.Close()
             Assert.True(Db.Isrepeated("Select * From BookList Where ID=2 And IsNew=99"))
             Assert.True(Rs.Read())
