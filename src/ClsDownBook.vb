@@ -481,14 +481,14 @@ Public Class ClsDownBook
             Dim m As Match = r.Match(TempCode)
             Do While m.Success
                 Dim XmlActT As New Clsxml("ActConfig/" & ActName & "/采集规则.xml")
-                Dim ImgUrl As String = m.Groups(2).Value
+                Dim TxtUrl As String = m.Groups(2).Value
                 Dim TxtName As String = SysFunction.Cfun.FormatName
-                If SysFunction.Cfil.DownWebFile(ImgUrl, "Temp/TempTXT/" & TxtName & ".txt") = True Then
-                    Dim TempVol As String = SysFunction.Cfil.ReadTxt("Temp/TempTXT/" & TxtName & ".txt", XmlActT.GetNodeXml("正文规则", "TXT文件编码"))
-                    TempVol = SysFunction.Cfun.ReplaceStr(TempVol, "document.write('", "")
-                    TempVol = SysFunction.Cfun.ReplaceStr(TempVol, "');", "")
+                If SysFunction.Cfil.DownWebFile(TxtUrl, "Temp/TempTXT/" & TxtName & ".txt") = True Then
+                    Dim TxtContent As String = SysFunction.Cfil.ReadTxt("Temp/TempTXT/" & TxtName & ".txt", XmlActT.GetNodeXml("正文规则", "TXT文件编码"))
+                    TxtContent = SysFunction.Cfun.ReplaceStr(TxtContent, "document.write('", "")
+                    TxtContent = SysFunction.Cfun.ReplaceStr(TxtContent, "');", "")
                     SysFunction.Cfil.DelFile("Temp/TempTXT/" & TxtName & ".txt")
-                    TempCode = TempCode.Replace(ImgUrl, TempVol)
+                    TempCode = TempCode.Replace(TxtUrl, TxtContent)
                     TempCode = SysFunction.Cfun.ReplaceStr(TempCode, XmlActT.GetNodeXml("正文规则", "TXT调用开始"), "")
                     TempCode = SysFunction.Cfun.ReplaceStr(TempCode, XmlActT.GetNodeXml("正文规则", "TXT调用结束"), "")
                 Else

@@ -22,19 +22,19 @@ Public Class Clsxml
         Dim Before As XmlDocument = mXmlDoc.CloneNode(True)
         Try
             Dim XmlRoot As Object = GetNode(mXmlDoc, "Root")
-            Dim api As String()
+            Dim Parts As String()
             ' Format is "Node|attr:value|attr:value"; the first part names the book node and the
             ' rest become its attributes.
-            api = Split(ChildNode, "|")
-            Dim MyChildNode As Object = GetNode(XmlRoot, api(0)) '找书
+            Parts = Split(ChildNode, "|")
+            Dim MyChildNode As Object = GetNode(XmlRoot, Parts(0)) '找书
             Dim j As Integer
 
-            For j = 1 To UBound(api)
-                Dim Nss() As String
-                Nss = Split(api(j), ":", 2)
+            For j = 1 To UBound(Parts)
+                Dim Attr() As String
+                Attr = Split(Parts(j), ":", 2)
                 ' A part without ":" throws here and returns False; the document goes back to
                 ' what it was before the call, so no later save stores the half-built node.
-                MyChildNode.SetAttribute(Nss(0), Nss(1))
+                MyChildNode.SetAttribute(Attr(0), Attr(1))
             Next j
             Dim AppChildNode As Object
             AppChildNode = GetNode(MyChildNode, App)

@@ -142,7 +142,7 @@ LoadError:
         End Try
     End Sub
     '--------------更新状态-----------------
-    Private Sub MyDown_MyEvent(ByVal nReturn As String) Handles MyDown.ReturnMsg
+    Private Sub MyDown_ReturnMsg(ByVal nReturn As String) Handles MyDown.ReturnMsg
         Dim TempStatus As String
         TempStatus = nReturn.ToString
         If TempStatus = "UpBookShelf" Then
@@ -172,7 +172,7 @@ LoadError:
         Out_IsOff = "Start"
         OutBookThr.Start(OutList)
     End Sub
-    Private Sub MyOutBook_MyEvent(ByVal nReturn As String) Handles MyOutBook.ReturnMsg
+    Private Sub MyOutBook_ReturnMsg(ByVal nReturn As String) Handles MyOutBook.ReturnMsg
         Me.BeginInvoke(New EventHandler(AddressOf SetStatus2), New Object() {nReturn, EventArgs.Empty})
     End Sub
     Public Sub SetStatus2(ByVal TempStatus As Object, ByVal e As EventArgs)
