@@ -35,15 +35,14 @@ Public Class ActList
     '编辑选中
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         TempStr = "编辑"
-        TempID = CType(DataGridView1.CurrentRow.Cells("规则名称").Value, String)
+        TempID = DataGridView1.CurrentRow.Cells("规则名称").Value
         ActConfig.ShowDialog()
         Call Load_List()
     End Sub
     '删除选中
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim objb_Click As DialogResult = MessageBox.Show("规则删除后，将不能恢复！", "警告", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
-        If objb_Click = Windows.Forms.DialogResult.OK Then
-            Cfil.DelFolder("ActConfig/" & CType(DataGridView1.CurrentRow.Cells("规则名称").Value, String))
+        If MessageBox.Show("规则删除后，将不能恢复！", "警告", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
+            Cfil.DelFolder("ActConfig/" & DataGridView1.CurrentRow.Cells("规则名称").Value)
             Call Load_List()
         End If
     End Sub

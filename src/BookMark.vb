@@ -59,7 +59,6 @@ Public Class BookMark
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If MessageBox.Show("书签删除后，将不能恢复！", "警告", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
-            Dim BookID As String = Me.DataGridView1.CurrentRow.Cells("ID").Value
             Dim cxml As New Clsxml("Bookmark.xml")
             cxml.DelAppXml(DataGridView1.CurrentRow.Cells("Path").Value, DataGridView1.CurrentRow.Cells("AppName").Value)
 

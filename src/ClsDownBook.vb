@@ -10,7 +10,7 @@ Public Class ClsDownBook
     '开始任务
 
     Public Sub Start(ByVal IsStop As String)
-        If SysFunction.Down_IsOff <> IsStop.ToString Then
+        If SysFunction.Down_IsOff <> IsStop Then
             Exit Sub
         End If
         Try
@@ -92,12 +92,10 @@ Public Class ClsDownBook
             '开始下载书籍内容
             RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "开始下载章节内容")
 
-            Dim ReadSql As String
             Dim BookList As OleDbDataReader
-            ReadSql = "Select * From Booklist Where IsDown=99 Order By Sort Asc"
             Dim sum As Integer = DownDs.Count("Select * From Booklist Where IsDown=99 Order by Sort Asc")
             Dim i As Integer
-            BookList = DownDs.Read(ReadSql)
+            BookList = DownDs.Read("Select * From Booklist Where IsDown=99 Order By Sort Asc")
             If BookList.HasRows Then
                 i = 0
                 Do While BookList.Read()
@@ -410,9 +408,8 @@ Public Class ClsDownBook
             Dim xmlcontent As String
             Dim Content As String
             Dim contentcode As String
-            Dim GetCode As New ClsGetWebCode
             Dim TempCode As String
-            TempCode = GetCode.GetCode(SysFunction.Cfun.HtmlDecode(BodyUrl), XmlAct.GetNodeXml("搜索规则", "编码"), XmlAct.GetNodeXml("搜索规则", "超时时间"), XmlAct.GetNodeXml("正文规则", "章节预加载"))
+            TempCode = SysFunction.CCod.GetCode(SysFunction.Cfun.HtmlDecode(BodyUrl), XmlAct.GetNodeXml("搜索规则", "编码"), XmlAct.GetNodeXml("搜索规则", "超时时间"), XmlAct.GetNodeXml("正文规则", "章节预加载"))
             If TempCode = "Errr" Then
                 RaiseEvent ReturnMsg("等待中任务：" & loadlist & "|" & "-" & "|" & "→×")
                 Exit Sub
@@ -560,7 +557,7 @@ Public Class ClsDownBook
                 Do While Vol.Read
                     Content = Content & "<div class=Vol>" & SysFunction.Cfun.HtmlDecode(Vol("Title")) & "</div>"
                     '遍历书籍目录
-                    BookList = DownDs.Read("Select * From BookList Where VolID='" & Replace(CStr(Vol("Title")), "'", "''") & "' Order by Sort Asc")
+                    BookList = DownDs.Read("Select * From BookList Where VolID='" & Replace(Vol("Title"), "'", "''") & "' Order by Sort Asc")
                     If BookList.HasRows Then
                         Do While BookList.Read
                             Content = Content & "<a class=""Pg"" href=""" & BookList("ID") & ".html"">" & SysFunction.Cfun.HtmlDecode(BookList("Title")) & "</a>"

@@ -66,7 +66,7 @@ Public Class Clsxml
             Dim XmlRoot As Xml.XmlNode = mXmlDoc.SelectSingleNode("Root")
             Dim MyChildNode As Xml.XmlNode = XmlRoot.SelectSingleNode(ChildNode) '找书
             Dim AppChildNode As Xml.XmlNode = MyChildNode.SelectSingleNode(App)
-            Return AppChildNode.InnerText.ToString
+            Return AppChildNode.InnerText
         Catch ex As Exception
             ' Callers see "Errr" for any failure, including a missing file, book or entry.
             Return "Errr"

@@ -72,10 +72,9 @@ Public Class FilterList
 
     '删除选中
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim objb_Click As DialogResult = MessageBox.Show("记录删除后，将不能恢复！", "警告", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
-        If objb_Click = Windows.Forms.DialogResult.OK Then
+        If MessageBox.Show("记录删除后，将不能恢复！", "警告", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
             ' This local TempID hides the field, so deleting leaves the field's value unchanged.
-            Dim TempID As String = CType(DataGridView1.CurrentRow.Cells("ID").Value, String)
+            Dim TempID As String = DataGridView1.CurrentRow.Cells("ID").Value
             Dim Xmlclass As New Clsxml("ActConfig/" & EName & "/" & Etemp & ".xml")
             Xmlclass.DelNodeXml(TempID)
             ' Reloading shows the file after the delete and rechecks the button state.
@@ -85,7 +84,7 @@ Public Class FilterList
     '编辑选中
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         TempStr = "编辑"                                            '默认为编辑
-        TempID = CType(DataGridView1.CurrentRow.Cells("ID").Value, String)
+        TempID = DataGridView1.CurrentRow.Cells("ID").Value
         If TempID = Nothing Then
             MsgBox("没有选中记录")
             Exit Sub

@@ -9,8 +9,7 @@ Public Class Main
 
     Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo LoadError
-        Dim MyIcon As New System.Drawing.Icon("ReadBook.ico")
-        Me.Icon = MyIcon
+        Me.Icon = New System.Drawing.Icon("ReadBook.ico")
         Control.CheckForIllegalCrossThreadCalls = False
         导航_停止.Visible = False
         内容.ObjectForScripting = Me
@@ -115,10 +114,10 @@ LoadError:
             ' A run started after a stop begins once the stopped one has ended.
             If DownThr(0) IsNot Nothing Then DownThr(0).Join()
             i = 0
-            Do While Down_IsOff = IsStop.ToString
+            Do While Down_IsOff = IsStop
                 DownThr(i) = New System.Threading.Thread(AddressOf MyDown.Start)
                 DownThr(i).IsBackground = True
-                DownThr(i).Start(IsStop.ToString())
+                DownThr(i).Start(IsStop)
 
                 i = i + 1
                 If i > 0 Then
@@ -143,9 +142,7 @@ LoadError:
     End Sub
     '--------------更新状态-----------------
     Private Sub MyDown_ReturnMsg(ByVal nReturn As String) Handles MyDown.ReturnMsg
-        Dim TempStatus As String
-        TempStatus = nReturn.ToString
-        If TempStatus = "UpBookShelf" Then
+        If nReturn = "UpBookShelf" Then
             Me.BeginInvoke(New MethodInvoker(AddressOf LoadBookShelf))
         Else
             Me.BeginInvoke(New EventHandler(AddressOf SetStatus), New Object() {nReturn, EventArgs.Empty})
@@ -176,7 +173,7 @@ LoadError:
         Me.BeginInvoke(New EventHandler(AddressOf SetStatus2), New Object() {nReturn, EventArgs.Empty})
     End Sub
     Public Sub SetStatus2(ByVal TempStatus As Object, ByVal e As EventArgs)
-        ToolStripStatusLabel4.Text = CStr(TempStatus)
+        ToolStripStatusLabel4.Text = TempStatus
     End Sub
 
     Sub LoadBookShelf()
@@ -253,15 +250,15 @@ LoadError:
         Dim rec1 As OleDb.OleDbDataReader = data.Read("Select * From BookVol Order by Sort Asc")
         If rec1.HasRows Then
             While rec1.Read
-                BookList.Rows.Add("", Cfun.HtmlDecode(CStr(rec1("Title"))), "Vol", "", "")
+                BookList.Rows.Add("", Cfun.HtmlDecode(rec1("Title")), "Vol", "", "")
                 Dim rec2 As OleDb.OleDbDataReader
                 rec2 = data.Read("Select * From BookList Where VolID='" & Replace(rec1("Title").ToString(), "'", "''") & "' Order by Sort Asc")
                 If rec2.HasRows Then
                     While rec2.Read
                         If rec2("IsNew") = 11 Then
-                            BookList.Rows.Add("", Cfun.HtmlDecode(CStr(rec2("Title"))), "New", rec2("ID"), Path)
+                            BookList.Rows.Add("", Cfun.HtmlDecode(rec2("Title")), "New", rec2("ID"), Path)
                         Else
-                            BookList.Rows.Add("", Cfun.HtmlDecode(CStr(rec2("Title"))), "Old", rec2("ID"), Path)
+                            BookList.Rows.Add("", Cfun.HtmlDecode(rec2("Title")), "Old", rec2("ID"), Path)
                         End If
                     End While
                 End If

@@ -145,7 +145,7 @@ Public Class ClsSearch
     End Structure : Public OutStr As OutMsg
     Public Event ReturnMsg(ByVal nReturn As OutMsg)
     Sub start(ByVal TempStop As String)
-        IsStop = TempStop.ToString
+        IsStop = TempStop
         ' The search runs only while the global Search_IsOff equals the token passed in. Changing
         ' Search_IsOff stops this worker at its next check.
         If Not Search_IsOff = IsStop Then Exit Sub
@@ -175,7 +175,7 @@ Public Class ClsSearch
     Private Sub SearchBookOne(ByVal ActName As String, ByVal SearchKey As String)
         Dim XmlFile As Clsxml
         XmlFile = New Clsxml("ActConfig/" & ActName & "/采集规则.xml")
-        If Not Search_IsOff = IsStop.ToString Then Exit Sub
+        If Not Search_IsOff = IsStop Then Exit Sub
         Dim SearchUrl As String = XmlFile.GetNodeXml("搜索规则", "搜书地址").Replace("{$Key$}", HttpUtility.UrlEncode(Trim(SearchKey), System.Text.Encoding.GetEncoding(XmlFile.GetNodeXml("搜索规则", "编码"))))
         Dim SearchListHtmlCode As String = CCod.GetCode(SearchUrl, XmlFile.GetNodeXml("搜索规则", "编码"), XmlFile.GetNodeXml("搜索规则", "超时时间"), XmlFile.GetNodeXml("搜索规则", "搜索预加载"))
         ' "Errr" is the failure value returned by fetching and extracting.
