@@ -1,7 +1,7 @@
 Imports System.Xml
 ''' <summary>
-''' Bookmark store: a Root element holding one child per book, each holding named entries; every
-''' change is saved to disk immediately.
+''' An XML file (rule, filter, book, queue or bookmark file): a Root element holding one child per
+''' section or book, each holding named entries; every change is saved to disk immediately.
 ''' </summary>
 Public Class Clsxml
     Private mXmlDoc As New XmlDocument

@@ -8,7 +8,7 @@ Module SysFunction
     Public Cini As New Clsini
 
     ''' <summary>
-    ''' Holds "Run", "Stop" or "Close".
+    ''' Holds "Stop", or the token (Cfun.FormatName) of the search that is running.
     ''' </summary>
     Public Search_IsOff As String = "Stop" 'Run  Stop Close
     Public Search_Thri As Integer = 0
