@@ -170,9 +170,9 @@ LoadError:
         OutBookThr.Start(OutList)
     End Sub
     Private Sub MyOutBook_ReturnMsg(ByVal nReturn As String) Handles MyOutBook.ReturnMsg
-        Me.BeginInvoke(New EventHandler(AddressOf SetStatus2), New Object() {nReturn, EventArgs.Empty})
+        Me.BeginInvoke(New EventHandler(AddressOf SetOutBookStatus), New Object() {nReturn, EventArgs.Empty})
     End Sub
-    Public Sub SetStatus2(ByVal TempStatus As Object, ByVal e As EventArgs)
+    Public Sub SetOutBookStatus(ByVal TempStatus As Object, ByVal e As EventArgs)
         ToolStripStatusLabel4.Text = TempStatus
     End Sub
 
